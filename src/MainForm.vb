@@ -15,6 +15,8 @@ Public Class MainForm
     Dim createcodef As CreateCodeForm
     Dim usermanf As UserManForm
     Dim aboutmef As AboutMeForm
+    Dim putinf As PutInForm
+    Dim putoutf As PutOutForm
     Private Sub SimpleButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim f As New PutOutForm
         f.Show()
@@ -22,7 +24,7 @@ Public Class MainForm
     Sub bindnar()
         Me.Bar2.ClearLinks()
         Me.NavBarControl1.Groups.Clear()
-        Dim dt As DataTable = Module1.wcfmd.UsersGet(" cid='" & Module1.cid & "' and id='" & Module1.uid & "'")
+        Dim dt As DataTable = Module1.web.myclient.UsersGet(" cid='" & Module1.cid & "' and id='" & Module1.uid & "'")
 
 
         If Not (dt Is Nothing) Then
@@ -38,7 +40,7 @@ Public Class MainForm
                     isman = dt.Rows(0)("isman")
                 End If
 
-                Dim mdt As DataTable = Module1.wcfmd.menusGet()
+                Dim mdt As DataTable = Module1.web.myclient.menusGet()
 
                 If isman = 1 Then
                     Dim gdt As DataTable = Module1.Menus_backtb(mdt)
@@ -246,6 +248,24 @@ Public Class MainForm
                 Else
                     Module1.wmapsf.Activate()
                 End If
+            Case "入库管理"
+                If putinf Is Nothing OrElse putinf.IsDisposed = True Then
+                    putinf = New PutInForm
+                    putinf.MdiParent = Me
+                    putinf.WindowState = FormWindowState.Maximized
+                    putinf.Show()
+                Else
+                    putinf.Activate()
+                End If
+            Case "出库管理"
+                If putoutf Is Nothing OrElse putoutf.IsDisposed = True Then
+                    putoutf = New PutOutForm
+                    putoutf.MdiParent = Me
+                    putoutf.WindowState = FormWindowState.Maximized
+                    putoutf.Show()
+                Else
+                    putoutf.Activate()
+                End If
             Case "出库操作"
                 If Module1.woutmapsf Is Nothing OrElse Module1.woutmapsf.IsDisposed = True Then
                     Module1.woutmapsf = New woutmapsform
@@ -264,7 +284,7 @@ Public Class MainForm
     End Sub
 
     Private Sub MainForm_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Module1.wcfmd.userlogInsert(Module1.cid, Module1.uname, "", 2, "")
+        Module1.web.myclient.userlogInsert(Module1.cid, Module1.uname, "", 2, "")
     End Sub
 
     Private Sub MainForm_Load(sender As Object, e As System.EventArgs) Handles Me.Load
@@ -298,7 +318,7 @@ Public Class MainForm
    
     Private Sub Timer2_Tick(sender As System.Object, e As System.EventArgs) Handles Timer2.Tick
         Try
-            Dim td As DateTime = Module1.wcfmd.BackTm()
+            Dim td As DateTime = Module1.web.myclient.BackTm()
             Me.BarStaticItem5.Caption = "网络正常"
             Me.BarStaticItem5.Appearance.ForeColor = Color.White
 

@@ -73,7 +73,7 @@ Public Class ProductsForm
 
                 ' CInt rounds halves to even, so 2.5 becomes 2 and 3.5 becomes 4, and values
                 ' outside the Integer range throw.
-                If a.a.AllBarCodeInsert(cid, uid, code, name, model, until, type, basemoney, salemoney, CInt(num), CInt(nonum), state, companyid) Then
+                If web.myclient.AllBarCodeInsert(cid, uid, code, name, model, until, type, basemoney, salemoney, CInt(num), CInt(nonum), state, companyid) Then
                     icount += 1
                 End If
             Next
@@ -123,10 +123,10 @@ Public Class ProductsForm
                     companyid = dr1(0).Item("id")
                 End If
 
-                Dim id As Integer = bb(i)("id")
+                Dim id As Integer = bb.Rows(i)("id")
                 ' AllBarCodeUpdate takes no stock or alert values, so edits to num and nonum are
                 ' not sent by this call.
-                If a.a.AllBarCodeUpdate(id, code, name, model, until, type, basemoney, salemoney, state, companyid) Then
+                If web.myclient.AllBarCodeUpdate(id, code, name, model, until, type, basemoney, salemoney, state, companyid) Then
                     jcount += 1
                 End If
             Next
@@ -139,7 +139,7 @@ Public Class ProductsForm
                 ' A deleted row throws when its current values are read, so the id is taken from
                 ' the Original version.
                 Dim aid As Integer = cc.Rows(i).Item("id", DataRowVersion.Original)
-                If a.a.ProducttypeDel(aid) Then
+                If web.myclient.AllbarCodeDel(aid) Then
                     kcount += 1
                 End If
             Next
@@ -156,12 +156,12 @@ Public Class ProductsForm
     '绑定表
     Public Sub bindgrid()
 
-        alltb = a.a.AllBarCodeGet(cid)
+        alltb = web.myclient.AllBarCodeGet(cid)
         GridControl1.DataSource = alltb
 
         ' The lists are cleared first so repeated calls do not add the same entries twice.
         RepositoryItemComboBox1.Items.Clear()
-        stb = a.a.SupplierTableGet(cid)
+        stb = web.myclient.SupplierTableGet(cid)
         For i As Integer = 0 To stb.Rows.Count - 1
             Dim companyname As String = stb.Rows(i).Item("companyname")
             Dim id As Integer = stb.Rows(i).Item("id")
@@ -169,7 +169,7 @@ Public Class ProductsForm
         Next
 
         RepositoryItemComboBox2.Items.Clear()
-        Dim btb As DataTable = a.a.UntilTableGet(cid)
+        Dim btb As DataTable = web.myclient.UntilTableGet(cid)
         For i As Integer = 0 To btb.Rows.Count - 1
             Dim until As String = btb.Rows(i).Item("until")
             RepositoryItemComboBox2.Items.Add(until)
@@ -186,7 +186,7 @@ Public Class ProductsForm
 
         Dim maxmark As Integer = 0
 
-        Dim producttb As DataTable = a.a.ProducttypeGet(cid)
+        Dim producttb As DataTable = web.myclient.ProducttypeGet(cid)
         If producttb.Rows.Count > 0 Then
             ' maxmark comes from the last row, so the rows must arrive ordered by mark or the
             ' higher levels are never added.
@@ -239,7 +239,7 @@ Public Class ProductsForm
         Dim node As TreeListNode = TreeList1.FocusedNode
         ' Index 1 is the id column, matching the {name, id, pid, sort} order given to AppendNode.
         Dim idd As Integer = node.GetValue(1)
-        GridControl1.DataSource = a.a.AllBarCodeGet2(cid, idd)
+        GridControl1.DataSource = web.myclient.AllBarCodeGet2(cid, idd)
 
     End Sub
     Private Sub TreeList1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TreeList1.DragDrop
@@ -258,7 +258,7 @@ Public Class ProductsForm
         If dataList IsNot Nothing AndAlso dataList.Count > 0 Then
             For i As Integer = 0 To dataList.Count - 1
                 Dim aid As Integer = dataList(i)("id")
-                a.a.AllBarcodeUpdateType(aid, id)
+                web.myclient.AllBarcodeUpdateType(aid, id)
             Next
             treebindgrid()
         End If
@@ -283,7 +283,7 @@ Public Class ProductsForm
                 Exit Sub
             End If
             Dim aid As String = GridView1.GetDataRow(GridView1.FocusedRowHandle).Item("id")
-            If a.a.AllbarCodeDel(aid) = False Then
+            If web.myclient.AllbarCodeDel(aid) = False Then
                 MsgBox("删除失败！", MsgBoxStyle.Information, "提示")
                 Exit Sub
             End If
@@ -380,14 +380,14 @@ Public Class ProductsForm
         ' inserted; other handles are updated by id.
         If e.RowHandle < 0 Then '新增
             ' A non-empty result is taken to mean the code is already used.
-            If a.a.AllBarCodeGetByCode(cid, code) <> "" Then
+            If web.myclient.AllBarCodeGetByCode(cid, code) <> "" Then
                 MsgBox("已经存在编码为" & code & "的商品了！", MsgBoxStyle.Information, "提示")
                 treebindgrid()
                 Exit Sub
             End If
             ' New rows are always inserted with stock 0 and alert 0, whatever was typed in those
             ' cells.
-            If a.a.AllBarCodeInsert(cid, uid, code, name, model, until, type, basemoney, salemoney, 0, 0, state, companyid) = False Then
+            If web.myclient.AllBarCodeInsert(cid, uid, code, name, model, until, type, basemoney, salemoney, 0, 0, state, companyid) = False Then
                 MsgBox("新增失败！", MsgBoxStyle.Information, "提示")
                 Exit Sub
             End If
@@ -395,7 +395,7 @@ Public Class ProductsForm
         Else '修改
             '采购价   销售价   库存   库存告警
             Dim id As Integer = dr("id")
-            If a.a.AllBarCodeUpdate(id, code, name, model, until, type, basemoney, salemoney, state, companyid) = False Then
+            If web.myclient.AllBarCodeUpdate(id, code, name, model, until, type, basemoney, salemoney, state, companyid) = False Then
                 MsgBox("修改失败！", MsgBoxStyle.Information, "提示")
             End If
         End If

@@ -6,7 +6,7 @@ Public Class ProducttypeForm
     '绑定树数据
     Sub bindtree()
         TreeList1.Nodes.Clear()  ' 清空数据
-        tb = a.a.ProducttypeGet(cid) ' 获取所有分类
+        tb = web.myclient.ProducttypeGet(cid) ' 获取所有分类
         Dim topMark As Integer = 0
         If tb.Rows.Count > 0 Then
             ' topMark comes from the last row, so rows must arrive ordered by mark ascending, or
@@ -42,7 +42,7 @@ Public Class ProducttypeForm
         If name = "" Then
             MsgBox("请填写完整！", MsgBoxStyle.Information, "提示")
         Else
-            a.a.producttypeInsert(uid, name, 0, 10, 0)
+            web.myclient.producttypeInsert(cid, name, 0, 10, 0)
             bindtree()
         End If
     End Sub
@@ -76,7 +76,7 @@ Public Class ProducttypeForm
             Dim pid As Integer = LabelControl4.Text '上级菜单ID
             ' LabelControl5 holds the selected node's parent id, so a parent id of 3 gives sort 4.
             Dim sort As Integer = LabelControl5.Text + 1 ' 要插入的排序为 上级菜单位置 加1
-            If Not (a.a.producttypeInsert(cid, name, pid, 10, sort)) Then
+            If Not (web.myclient.producttypeInsert(cid, name, pid, 10, sort)) Then
                 MsgBox("增加失败！", MsgBoxStyle.Information, "提示")
             Else  '增加成功
                 bindtree()
@@ -99,7 +99,7 @@ Public Class ProducttypeForm
             Dim sort As Integer = TreeList1.FocusedNode.GetValue(3) ' 获取排序
             Dim mark As Integer = TreeList1.FocusedNode.GetValue(2) '获取等级
 
-            If Not (a.a.ProducttypeUpdate(CInt(pid), name, mark, sort, Pname)) Then
+            If Not (web.myclient.ProducttypeUpdate(CInt(pid), name, mark, sort, Pname)) Then
                 MsgBox("修改失败！", MsgBoxStyle.Information, "提示")
             Else
                 bindtree()
@@ -117,7 +117,7 @@ Public Class ProducttypeForm
         ' asking.
         If TreeList1.FocusedNode.HasChildren = True Then
             If MsgBox("该节点下所有类型将被删除！", MsgBoxStyle.YesNo, "提示") = MsgBoxResult.Yes Then
-                If Not (a.a.ProducttypeDel(pid)) Then
+                If Not (web.myclient.ProducttypeDel(pid)) Then
                     MsgBox("删除失败！", MsgBoxStyle.Information, "提示")
                     Exit Sub
                 Else
@@ -125,7 +125,7 @@ Public Class ProducttypeForm
                 End If
             End If
         Else
-            If Not (a.a.ProducttypeDel(pid)) Then
+            If Not (web.myclient.ProducttypeDel(pid)) Then
                 MsgBox("删除失败！", MsgBoxStyle.Information, "提示")
                 Exit Sub
             Else

@@ -20,7 +20,7 @@ Public Class PutInForm
         ' Cleared first so that reloading does not append duplicate lines.
         lasttb.Rows.Clear()
         Dim putintablecode As String = TextEdit1.Text
-        Dim putintablef As DataTable = a.a.putintableget(cid, putintablecode)
+        Dim putintablef As DataTable = web.myclient.putintableget(cid, putintablecode)
         ' One id test per receipt line is joined with "or". It stays empty when the receipt has no
         ' lines.
         Dim where As String = ""
@@ -32,7 +32,7 @@ Public Class PutInForm
             End If
         Next
         Dim barf As DataTable
-        If where <> "" Then barf = a.a.AllbarCodeGetBycodeMul(cid, where)
+        If where <> "" Then barf = web.myclient.AllbarCodeGetBycodeMul(cid, where)
         For j = 0 To putintablef.Rows.Count - 1
             Dim id As Integer = putintablef.Rows(j)("id")
             Dim code As String = putintablef.Rows(j)("code")
@@ -61,7 +61,7 @@ Public Class PutInForm
 
     Public Sub bindtree()
         TreeList1.Nodes.Clear()
-        Dim tablef As DataTable = a.a.ProducttypeGet(cid)
+        Dim tablef As DataTable = web.myclient.ProducttypeGet(cid)
         Dim maxid As Integer = 0
         If tablef.Rows.Count > 0 Then
             maxid = tablef.Rows(tablef.Rows.Count - 1)("mark")
@@ -93,7 +93,7 @@ Public Class PutInForm
         ' Index 1 is the id column.
         Dim tid As Integer = sodnode.GetValue(1)
         bindgrid()
-        Dim barf As DataTable = a.a.AllBarCodeGet2(cid, tid)
+        Dim barf As DataTable = web.myclient.AllBarCodeGet2(cid, tid)
 
     End Sub
     Private Sub TreeList1_FocusedNodeChanged(sender As Object, e As DevExpress.XtraTreeList.FocusedNodeChangedEventArgs) Handles TreeList1.FocusedNodeChanged
@@ -104,7 +104,7 @@ Public Class PutInForm
         If e.KeyCode = Keys.Delete Then
             If MessageBox.Show("确定要删除?", "确认", MessageBoxButtons.YesNo) <> Windows.Forms.DialogResult.Yes Then Return
             Dim tid As String = GridView1.GetDataRow(GridView1.FocusedRowHandle)("id")
-            If Not a.a.ProducttypeDel(tid) Then
+            If Not web.myclient.ProducttypeDel(tid) Then
                 MsgBox("删除失败！", MsgBoxStyle.Information, "提示")
                 Return
             End If
@@ -131,12 +131,12 @@ Public Class PutInForm
         ' The product name cell holds "name[code]", and the text between the brackets is the code.
         ' For example, with "Milk[A01]", "[" is at 5 and "]" is at 9, so Mid(p, 6, 3) gives "A01".
         Dim code As String = Mid(productname, InStr(productname, "[") + 1, InStr(productname, "]") - InStr(productname, "[") - 1) '截取编码
-        Dim pid As Integer = a.a.AllBarCodeGetByCode(cid, code)
+        Dim pid As Integer = web.myclient.AllBarCodeGetByCode(cid, code)
 
         ' A negative handle is the new-item row, and only that row is saved. Edits to existing
         ' rows are rejected and reloaded away.
         If e.RowHandle < 0 Then
-            If Not a.a.putinInsert(cid, uid, TextEdit1.Text, pid, Now(), num) Then
+            If Not web.myclient.putinInsert(cid, uid, TextEdit1.Text, pid, Now(), num) Then
                 MsgBox("新增失败！", MsgBoxStyle.Information, "提示")
                 Return
             End If

@@ -10,17 +10,17 @@ Public Class RegForm
         Dim UserName = TextEdit1.Text
 
         Dim companyname As String = TextEdit3.Text
-        Dim CompanysID As String = Module1.Server.Client.CompanysGetIDByName(companyname)
+        Dim CompanysID As String = Module1.web.myclient.CompanysGetIDByName(companyname)
         If CompanysID = "" Then
-            Dim CompanysInsert As Boolean = Module1.Server.Client.CompanysInsert(companyname)
+            Dim CompanysInsert As Boolean = Module1.web.myclient.CompanysInsert(companyname)
             ' The ID is read back by name, since the insert reports only success or failure.
-            CompanysID = Module1.Server.Client.CompanysGetIDByName(companyname)
-            If Module1.Server.Client.UsersExist(UserName, CompanysID) Then
+            CompanysID = Module1.web.myclient.CompanysGetIDByName(companyname)
+            If Module1.web.myclient.UsersExist(UserName, CompanysID) Then
                 MsgBox(UserName & "该用户名已经被注册！", MsgBoxStyle.Information, "提示")
                 Exit Sub
             End If
             Dim UserPassWord = TextEdit2.Text
-            Dim UsersInsertinto As Boolean = Module1.Server.Client.UsersInsertinto(UserName, CompanysID, UserPassWord, 1)
+            Dim UsersInsertinto As Boolean = Module1.web.myclient.UsersInsertinto(UserName, CompanysID, UserPassWord, 1)
             ' Only a successful insert clears the user name and password; the company name stays
             ' in its box.
             If UsersInsertinto Then

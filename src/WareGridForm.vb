@@ -16,7 +16,7 @@ Public Class WareGridForm
         lasttb.Columns.Add("companyid")
         lasttb.Columns.Add("companyname")
         ' The supplier table is loaded once here, and getpptb resolves each companyid against it.
-        stb = Remote.Service.SupplierTableGet(CInt(cid))
+        stb = web.myclient.SupplierTableGet(CInt(cid))
         bindtree()
         bindcangku()
     End Sub
@@ -32,7 +32,7 @@ Public Class WareGridForm
         If wbarr.Length > 0 Then
             pid = wbarr(0).Item("id")
         End If
-        pptb = Remote.Service.wstockGet(CInt(cid), pid)
+        pptb = web.myclient.wstockGet(CInt(cid), pid)
         ' These columns are not returned by wstockGet. They are filled below from the barcode and
         ' supplier tables.
         pptb.Columns.Add("type", GetType(Integer))
@@ -54,7 +54,7 @@ Public Class WareGridForm
         Dim bartb As DataTable
         ' With no stock rows the remote call is skipped, and type and companyname stay empty.
         If tempstr <> "" Then
-            bartb = Remote.Service.AllbarCodeGetBycodeMul(cid, tempstr)
+            bartb = web.myclient.AllbarCodeGetBycodeMul(cid, tempstr)
             For i As Integer = 0 To pptb.Rows.Count - 1
                 pid2 = pptb.Rows(i).Item("pid")
                 Dim barr As DataRow() = bartb.Select("id='" & pid2 & "'")
@@ -80,7 +80,7 @@ Public Class WareGridForm
     End Sub
 
     Sub bindcangku()
-        wtb = Remote.Service.WarehouseGet(CInt(cid))
+        wtb = web.myclient.WarehouseGet(CInt(cid))
         ComboBoxEdit1.Properties.Items.Clear()
         For i As Integer = 0 To wtb.Rows.Count - 1
             Dim name As String
@@ -90,7 +90,7 @@ Public Class WareGridForm
     End Sub
     Sub bindtree()
         TreeList1.Nodes.Clear()
-        Dim ptb As DataTable = Remote.Service.ProducttypeGet(cid)
+        Dim ptb As DataTable = web.myclient.ProducttypeGet(cid)
         Dim max As Integer
         max = 0
         If ptb.Rows.Count > 0 Then
@@ -163,7 +163,7 @@ Public Class WareGridForm
         Dim typeid As Integer = e.Node.GetValue(1)
         If pptb Is Nothing Then Exit Sub
         Dim barr As DataRow() = pptb.Select("type='" & typeid & "'")
-        Dim bartb As DataTable = Remote.Service.AllBarCodeGet2(cid, typeid)
+        Dim bartb As DataTable = web.myclient.AllBarCodeGet2(cid, typeid)
 
         For i As Integer = 0 To barr.Length - 1
             Dim pid As Integer = barr(i)("pid")

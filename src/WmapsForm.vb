@@ -39,8 +39,8 @@ Public Class WmapsForm
     End Sub
 
     Sub bindcombox()
-        wtb = a.a.WarehouseGet(cid)
-        stb = a.a.SupplierTableGet(cid)
+        wtb = web.myclient.WarehouseGet(cid)
+        stb = web.myclient.SupplierTableGet(cid)
         '付值下拉框
         ComboBoxEdit2.Properties.Items.Clear()
         For i As Integer = 0 To wtb.Rows.Count - 1
@@ -62,7 +62,7 @@ Public Class WmapsForm
         ' supplier's products.
         Select Case ComboBoxEdit1.Text
             Case "全部产品"
-                ptb = a.a.AllBarCodeGet(cid)
+                ptb = web.myclient.AllBarCodeGet(cid)
                 For i As Integer = 0 To ptb.Rows.Count - 1
                     Dim sid As Integer = ptb.Rows(i).Item("id")
                     Dim scode As String = ptb.Rows(i).Item("code")
@@ -72,7 +72,7 @@ Public Class WmapsForm
                 Dim sroww() As DataRow = stb.Select("companyname='" & ComboBoxEdit1.Text & "'")
                 If (sroww.Length > 0) Then
                     Dim sid As Integer = sroww(0).Item("id")
-                    ptb = a.a.AllBarCodeGet3(cid, sid)
+                    ptb = web.myclient.AllBarCodeGet3(cid, sid)
                     For i As Integer = 0 To ptb.Rows.Count - 1
                         Dim pid As Integer = ptb.Rows(i).Item("id")
                         Dim pcode As String = ptb.Rows(i).Item("code")
@@ -122,8 +122,8 @@ Public Class WmapsForm
         For i As Integer = 0 To ergrr.Length - 1
             Dim a1 As String = ergrr(i).Item("code")
             Dim a2 As String = ergrr(i).Item("pname")
-            a.a.AllBarCodeInsert(cid, uid, a1, a2, "", "", 0, 0, 0, 0, 0, "", 0)
-            Dim id As String = a.a.AllBarCodeGetByCode(cid, a1)
+            web.myclient.AllBarCodeInsert(cid, uid, a1, a2, "", "", 0, 0, 0, 0, 0, "", 0)
+            Dim id As String = web.myclient.AllBarCodeGetByCode(cid, a1)
             ergrr(i).Item("pid") = id
         Next
 
@@ -141,7 +141,7 @@ Public Class WmapsForm
                 ' The quantity is held as Double and converted to Integer here, so fractions are
                 ' rounded, for example 2.5 becomes 2.
                 Dim num As Integer = dt.Rows(i).Item("num")
-                If a.a.wmapsInsert(cid, pid, wid, num, uid) = False Then
+                If web.myclient.wmapsInsert(cid, pid, wid, num, uid) = False Then
                     MsgBox(pid & "保存错误!", MsgBoxStyle.Information, "提示")
                 Else
                     Dim ida As Integer = dt.Rows(i).Item("id")
@@ -216,7 +216,7 @@ Public Class WmapsForm
             If tojtb = "" Then
                 Exit Sub
             End If
-            Dim tmptb As DataTable = a.a.AllbarCodeGetBycodeMul(cid, tojtb)
+            Dim tmptb As DataTable = web.myclient.AllbarCodeGetBycodeMul(cid, tojtb)
             For k As Integer = 0 To CaheTable.Rows.Count - 1
                 Dim code As String = CaheTable.Rows(k).Item("code")
                 Dim rr() As DataRow = tmptb.Select("code='" & code.Replace("'", "''") & "'")

@@ -9,7 +9,7 @@ Public Class backinfoclass
         Try
 
 
-            Dim dt As DataTable = Module1.Service.Client.newstableGet(False)
+            Dim dt As DataTable = Module1.web.myclient.newstableGet(False)
             If dt.Rows.Count > 0 Then
 
                 If Not IsDBNull(dt.Rows(0)("title")) Then

@@ -39,8 +39,8 @@ Public Class woutmapsform
     End Sub
 
     Public Sub bindcombox()
-        wtb = a.a.WarehouseGet(cid)
-        stb = a.a.SupplierTableGet(cid)
+        wtb = web.myclient.WarehouseGet(cid)
+        stb = web.myclient.SupplierTableGet(cid)
         ComboBoxEdit2.Properties.Items.Clear()
         For i As Integer = 0 To wtb.Rows.Count - 1
             ComboBoxEdit2.Properties.Items.Add(wtb.Rows(i)("name"))
@@ -109,7 +109,7 @@ Public Class woutmapsform
                     MsgBox("出库数量不能超过库存!", MsgBoxStyle.Information, "提示")
                 Else
                     ' CInt rounds to even, so a quantity of 2.5 posts as 2 and 3.5 posts as 4.
-                    If Not a.a.woutmapsInsert(cid, pid, whid, CInt(num), uid) Then
+                    If Not web.myclient.woutmapsInsert(cid, pid, whid, CInt(num), uid) Then
                         MsgBox(pid & "保存错误!", MsgBoxStyle.Information, "提示")
                     Else
                         Dim arr() As DataRow = lasttb.Select("id='" & id & "'")
@@ -136,7 +136,7 @@ Public Class woutmapsform
         End If
         ' Reloads the stock snapshot after posting so rows added afterwards show the reduced
         ' stock; rows already in the grid keep their old value.
-        pptb = a.a.wstockGet(cid, wid)
+        pptb = web.myclient.wstockGet(cid, wid)
     End Sub
 
     Private Sub ComboBoxEdit2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxEdit2.SelectedIndexChanged
@@ -147,7 +147,7 @@ Public Class woutmapsform
             wid = wa(0)("id")
         End If
 
-        pptb = a.a.wstockGet(cid, wid)
+        pptb = web.myclient.wstockGet(cid, wid)
 
 
         ' Builds an OR filter of product ids with stock, e.g. pids 3 and 7 give " id='3' or
@@ -164,7 +164,7 @@ Public Class woutmapsform
 
         ' ptb holds only products stocked in the chosen warehouse, so the barcode list and
         ' supplier filter never offer others.
-        ptb = a.a.AllbarCodeGetBycodeMul(cid, wheres)
+        ptb = web.myclient.AllbarCodeGetBycodeMul(cid, wheres)
 
         RepositoryItemComboBox1.Items.Clear()
 
@@ -252,7 +252,7 @@ Public Class woutmapsform
                 Exit Sub
             End If
 
-            Dim tmptb = Module1.a.a.AllbarCodeGetBycodeMul(cid, wheres)
+            Dim tmptb = Module1.web.myclient.AllbarCodeGetBycodeMul(cid, wheres)
 
             ' Codes not found in tmptb are skipped, and a code listed twice yields two rows of
             ' quantity 1 each.

@@ -1,0 +1,53 @@
+<Collection("IxriNo")>
+Public Class PutSlipTests
+    Private ReadOnly fx As ServiceFixture
+
+    Public Sub New(ByVal fx As ServiceFixture)
+        Me.fx = fx
+    End Sub
+
+    <Theory>
+    <InlineData("入库管理")>
+    <InlineData("出库管理")>
+    Public Sub SlipLineIsSavedUnderItsNumberAndNeedsOne(ByVal caption As String)
+        Dim main As MainForm = fx.LogIn("单据测试公司" & caption)
+        Using box As New MsgBoxWatcher
+            Try
+                fx.Client.AllBarCodeInsert(Module1.cid, Module1.uid, "P01", "饼干", "", "", 0, 0, 0, 0, 0, "", 0)
+                Dim pid As String = fx.Client.AllBarCodeGetByCode(Module1.cid, "P01")
+                main.clickitem(caption)
+                Dim slip As Form = main.MdiChildren.First(Function(c) c.Text = caption)
+
+                ' Without a slip number the line is refused and nothing is saved.
+                Query(slip, "")
+                StockListTests.AddLine(slip, "饼干[P01]", 4, "productname")
+                Assert.Equal({"请输入单号！"}, box.Texts)
+                Assert.Equal(0, StockListTests.Rows(slip).Rows.Count)
+
+                Query(slip, "S-1")
+                StockListTests.AddLine(slip, "饼干[P01]", 4, "productname")
+                Assert.Equal(0, Query(slip, "S-2").Rows.Count)
+                Dim rows As DataTable = Query(slip, "S-1")
+                Assert.Equal(1, rows.Rows.Count)
+                Assert.Equal({"饼干[P01]", "4"}, {CStr(rows.Rows(0)("productname")), CStr(rows.Rows(0)("num"))})
+
+                ' Each slip kind keeps its own lines.
+                Dim isin As Boolean = caption = "入库管理"
+                Dim own As DataTable = If(isin, fx.Client.putintableget(Module1.cid, "S-1"), fx.Client.PutOutTableget(Module1.cid, "S-1"))
+                Dim other As DataTable = If(isin, fx.Client.PutOutTableget(Module1.cid, "S-1"), fx.Client.putintableget(Module1.cid, "S-1"))
+                Assert.Equal(pid, CStr(own.Rows(0)("aid")))
+                Assert.Equal(0, other.Rows.Count)
+                Assert.Equal(1, box.Texts.Count)
+            Finally
+                main.Close()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>Types the slip number and clicks 查询单号; returns the lines shown.</summary>
+    Private Shared Function Query(ByVal slip As Form, ByVal number As String) As DataTable
+        ServiceFixture.SetText(slip, "TextEdit1", number)
+        StockListTests.Click(slip, "SimpleButton1")
+        Return StockListTests.Rows(slip)
+    End Function
+End Class
