@@ -46,13 +46,14 @@ Public Class BaseDataTests
     <InlineData("仓库管理", "name", "请填写仓库名称！")>
     Public Sub RowsAddedChangedAndDeletedReachTheService(ByVal menu As String, ByVal field As String, ByVal refusal As String)
         Dim main As MainForm = fx.LogIn(menu & "测试公司")
+        Dim cid As String = fx.Client.CompanysGetIDByName(menu & "测试公司")
         Try
             Dim view As GridView = OpenGrid(main, menu)
             Dim read As Func(Of DataTable) = Function()
                                                  Select Case menu
-                                                     Case "计量单位" : Return fx.Client.UntilTableGet(Module1.cid)
-                                                     Case "供应商管理" : Return fx.Client.SupplierTableGet(Module1.cid)
-                                                     Case Else : Return fx.Client.WarehouseGet(Module1.cid)
+                                                     Case "计量单位" : Return fx.Client.UntilTableGet(cid)
+                                                     Case "供应商管理" : Return fx.Client.SupplierTableGet(cid)
+                                                     Case Else : Return fx.Client.WarehouseGet(cid)
                                                  End Select
                                              End Function
             ' Every column the screen shows gets a value of its own.

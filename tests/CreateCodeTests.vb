@@ -15,8 +15,9 @@ Public Class CreateCodeTests
     Public Sub ProductCodesPreviewAsBarcodesThatReadBack()
         Dim main As MainForm = fx.LogIn("自制条码公司")
         Try
+            Dim cid As String = fx.Client.CompanysGetIDByName("自制条码公司")
             For Each code As String In {"A1001", "6901234567892", "hello-42"}
-                fx.Client.AllBarCodeInsert(Module1.cid, Module1.uid, code, "商品" & code, "", "", 0, 0, 0, 0, 0, "", 0)
+                fx.Client.AllBarCodeInsert(cid, "", code, "商品" & code, "", "", 0, 0, 0, 0, 0, "", 0)
             Next
             main.clickitem("自制条码")
             Dim f As CreateCodeForm = main.ActiveMdiChild

@@ -21,7 +21,7 @@ Public Class UserManTests
                 BaseDataTests.EditRow(view, GridControl.NewItemRowHandle, "name", "李四", "pwd", "789", "isman", 1)
 
                 ' The user selects 李四's row, checks two menus and saves.
-                Dim users As DataTable = fx.Client.UsersGetCid(Module1.cid)
+                Dim users As DataTable = fx.Client.UsersGetCid(fx.Client.CompanysGetIDByName("权限测试公司"))
                 Assert.Equal(2, users.Rows.Count)
                 view.FocusedRowHandle = Enumerable.Range(0, 2).First(Function(i) view.GetDataRow(i)("name") = "李四")
                 f.bindright()

@@ -9,6 +9,9 @@ Namespace My
             Me.EnableVisualStyles = True
             Me.SaveMySettingsOnExit = True
             Me.ShutDownStyle = Global.Microsoft.VisualBasic.ApplicationServices.ShutdownMode.AfterAllFormsClose
+            ' Under Mono the service client stalls after a few calls made on the UI thread while
+            ' a Windows Forms synchronization context is installed there.
+            Global.System.Windows.Forms.WindowsFormsSynchronizationContext.AutoInstall = False
         End Sub
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _

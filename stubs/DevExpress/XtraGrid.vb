@@ -324,6 +324,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             AddHandler _grid.CellValuePushed, AddressOf OnCellValuePushed
             AddHandler _grid.CurrentCellChanged, AddressOf OnCurrentCellChanged
             AddHandler _grid.Reset, Sub(s, e) SyncRows()
+            AddHandler _grid.EnterKey, AddressOf OnEnterKey
             AddHandler _grid.Leave, Sub(s, e) Defer()
             AddHandler _grid.CellFormatting, AddressOf OnCellFormatting
             AddHandler _grid.RowPostPaint, AddressOf OnRowPostPaint
@@ -461,6 +462,13 @@ Namespace DevExpress.XtraGrid.Views.Grid
             If handle = _focused Then Return
             _focused = handle
             Defer()
+        End Sub
+
+        ' Enter in the new-item row adds the typed row; the new-item row stays focused for the next one.
+        Private Sub OnEnterKey(sender As Object, e As CancelEventArgs)
+            If _focused <> GridControl.NewItemRowHandle OrElse _newRow Is Nothing Then Return
+            e.Cancel = True
+            _grid.BeginInvoke(New MethodInvoker(AddressOf UpdateCurrentRow))
         End Sub
 
         ''' <summary>Commits the row that was left, after the grid has finished moving its current cell.</summary>
@@ -621,6 +629,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Inherits DataGridView
         Friend Resetting As Boolean
         Friend Event Reset As EventHandler
+        Friend Event EnterKey As CancelEventHandler
 
         Protected Overrides Sub OnHandleCreated(e As EventArgs)
             Resetting = True
@@ -646,6 +655,16 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 End Select
             End If
             Return MyBase.ProcessKeyPreview(m)
+        End Function
+
+        ' Enter outside a cell editor asks EnterKey first; Cancel means it was handled there.
+        Protected Overrides Function ProcessDataGridViewKey(e As KeyEventArgs) As Boolean
+            If e.KeyData = Keys.Enter Then
+                Dim args As New CancelEventArgs
+                RaiseEvent EnterKey(Me, args)
+                If args.Cancel Then Return True
+            End If
+            Return MyBase.ProcessDataGridViewKey(e)
         End Function
 
         Protected Overrides Sub OnBindingContextChanged(e As EventArgs)

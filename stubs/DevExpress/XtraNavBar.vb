@@ -69,6 +69,7 @@ Namespace DevExpress.XtraNavBar
             AddHandler lbl.MouseEnter, Sub() SetLook(lbl, HotBack, it.AppearanceHotTracked.ForeColor, normal)
             AddHandler lbl.MouseLeave, Sub() SetLook(lbl, Color.Transparent, normal, normal)
             AddHandler lbl.MouseDown, Sub() SetLook(lbl, PressedBack, it.AppearancePressed.ForeColor, normal)
+            AddHandler lbl.MouseUp, Sub() SetLook(lbl, HotBack, it.AppearanceHotTracked.ForeColor, normal)
             AddHandler lbl.Click, Sub() link.PerformClick()
             Return lbl
         End Function
@@ -198,12 +199,9 @@ End Namespace
 
 Namespace DevExpress.XtraNavBar.ViewInfo
 
-    ''' <summary>The designer's choice of view and skin; the stand-in draws one look.</summary>
+    ''' <summary>The designer's choice of view and skin; the stand-in draws one look whatever the skin.</summary>
     Public Class StandardSkinNavigationPaneViewInfoRegistrator
-        Public ReadOnly Property SkinName As String
-
         Public Sub New(skinName As String)
-            Me.SkinName = skinName
         End Sub
     End Class
 End Namespace

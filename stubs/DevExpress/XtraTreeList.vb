@@ -36,6 +36,8 @@ Namespace DevExpress.XtraTreeList
             Else
                 parent.Nodes.Add(node)
             End If
+            ' As in a tree list, the first node of an empty tree takes the focus.
+            If _focused Is Nothing Then FocusedNode = node
             Return node
         End Function
 
@@ -66,10 +68,9 @@ Namespace DevExpress.XtraTreeList
             End Get
             Set(value As TreeListNode)
                 If value Is _focused Then Return
-                Dim old As TreeListNode = _focused
                 _focused = value
                 SelectedNode = value
-                RaiseEvent FocusedNodeChanged(Me, New FocusedNodeChangedEventArgs(old, value))
+                RaiseEvent FocusedNodeChanged(Me, New FocusedNodeChangedEventArgs(value))
             End Set
         End Property
 
@@ -131,11 +132,9 @@ Namespace DevExpress.XtraTreeList
 
     Public Class FocusedNodeChangedEventArgs
         Inherits EventArgs
-        Public ReadOnly Property OldNode As TreeListNode
         Public ReadOnly Property Node As TreeListNode
 
-        Public Sub New(oldNode As TreeListNode, node As TreeListNode)
-            Me.OldNode = oldNode
+        Public Sub New(node As TreeListNode)
             Me.Node = node
         End Sub
     End Class
