@@ -151,6 +151,7 @@ Partial Class WmapsReportForm
         Me.GridColumn4.Name = "GridColumn4"
         Me.GridColumn4.Visible = True
         Me.GridColumn4.VisibleIndex = 3
+        Me.GridColumn4.Width = 140
         '
         'GridColumn5
         '

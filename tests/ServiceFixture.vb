@@ -22,6 +22,9 @@ Public Class ServiceFixture
     Public ReadOnly Client As New ServiceReference1.Service1Client
 
     Public Sub New()
+        ' As the program's start does: under Mono the client stalls on a thread that has a Windows
+        ' Forms synchronization context.
+        WindowsFormsSynchronizationContext.AutoInstall = False
         host = Service1.Program.Start(Client.Endpoint.Address.Uri.ToString(), storepath)
     End Sub
 

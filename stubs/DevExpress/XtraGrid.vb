@@ -465,10 +465,15 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Sub
 
         ' Enter in the new-item row adds the typed row; the new-item row stays focused for the next one.
+        ' An Enter still inside a cell editor (one that closed a combo list) is left to the editor.
         Private Sub OnEnterKey(sender As Object, e As CancelEventArgs)
-            If _focused <> GridControl.NewItemRowHandle OrElse _newRow Is Nothing Then Return
-            e.Cancel = True
-            _grid.BeginInvoke(New MethodInvoker(AddressOf UpdateCurrentRow))
+            Console.WriteLine("ENTERKEY edit=" & _grid.IsCurrentCellInEditMode & " " & Environment.StackTrace.Split(vbLf).Skip(2).Take(12).Aggregate(Function(a, b) a & vbLf & b))
+            If _grid.IsCurrentCellInEditMode Then
+                e.Cancel = True
+            ElseIf _focused = GridControl.NewItemRowHandle AndAlso _newRow IsNot Nothing Then
+                e.Cancel = True
+                _grid.BeginInvoke(New MethodInvoker(AddressOf UpdateCurrentRow))
+            End If
         End Sub
 
         ''' <summary>Commits the row that was left, after the grid has finished moving its current cell.</summary>

@@ -4,7 +4,7 @@
 Imports System.IO
 Imports System.ServiceModel
 
-<ServiceBehavior(InstanceContextMode:=InstanceContextMode.Single, ConcurrencyMode:=ConcurrencyMode.Multiple)>
+<ServiceBehavior(InstanceContextMode:=InstanceContextMode.Single, ConcurrencyMode:=ConcurrencyMode.Multiple, UseSynchronizationContext:=False)>
 Public Class Service1
     Implements IService1
 
