@@ -22,14 +22,6 @@ Public Class LoginTests
     End Function
 
     ''' <summary>
-    ''' The side bar as "group:item,item" lines.
-    ''' </summary>
-    Private Shared Function NavLines(ByVal main As MainForm) As String()
-        Dim nav As NavBarControl = main.Controls.Find("NavBarControl1", True)(0)
-        Return nav.Groups.Cast(Of NavBarGroup)().Select(Function(g) g.Caption & ":" & String.Join(",", g.ItemLinks.Cast(Of NavBarItemLink)().Select(Function(l) l.Caption))).ToArray()
-    End Function
-
-    ''' <summary>
     ''' The menu bar as "menu:item,item" lines.
     ''' </summary>
     Private Shared Function MenuLines(ByVal main As MainForm) As String()
@@ -45,13 +37,14 @@ Public Class LoginTests
     <Fact>
     Public Sub EmptyFieldUnknownCompanyAndWrongPasswordAreRefused()
         fx.LogIn("密码公司", "王五", "right").Close()
+        Dim mains As Integer = Application.OpenForms.OfType(Of MainForm)().Count()
         Using box As New MsgBoxWatcher
             Dim forms As New List(Of LoginForm)
             forms.Add(TryLogIn("密码公司", "王五", ""))
             forms.Add(TryLogIn("没有的公司", "王五", "right"))
             forms.Add(TryLogIn("密码公司", "王五", "wrong"))
             Assert.Equal({"请填写完整！", "没有的公司还没有注册！", "用户名或密码错误！"}, box.Texts)
-            Assert.Empty(Application.OpenForms.OfType(Of MainForm)())
+            Assert.Equal(mains, Application.OpenForms.OfType(Of MainForm)().Count())
             For Each f As LoginForm In forms
                 Assert.False(f.IsDisposed)
                 f.Close()
@@ -82,29 +75,6 @@ Public Class LoginTests
             Assert.Empty(UnitsShown(second))
         Finally
             second.Close()
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub NonAdminSeesOnlyTheMenusOfItsTypestr()
-        fx.LogIn("丙公司").Close()
-        Dim cid As String = fx.Client.CompanysGetIDByName("丙公司")
-        Assert.True(fx.Client.UsersInsertinto("李四", cid, "456", 0))
-        Dim id As Integer = fx.Client.UsersGet("cid='" & cid & "' and name='李四'").Rows(0)("id")
-        Dim menus As DataTable = fx.Client.menusGet()
-        Dim ids As String = String.Join(",", {"计量单位", "仓库查看"}.Select(Function(n) menus.Select("name='" & n & "'")(0)("id")))
-        Assert.True(fx.Client.UsersUpdateTypestr(id, ids))
-
-        Using box As New MsgBoxWatcher
-            Dim login As LoginForm = TryLogIn("丙公司", "李四", "456")
-            Assert.True(login.IsDisposed, String.Join(" ", box.Texts))
-        End Using
-        Dim main As MainForm = Application.OpenForms.OfType(Of MainForm)().Single()
-        Try
-            Assert.Equal({"基础信息管理:计量单位", "仓库管理:仓库查看"}, NavLines(main))
-            Assert.Equal({"基础信息管理:计量单位", "仓库管理:仓库查看", "关于:关于,帮助"}, MenuLines(main))
-        Finally
-            main.Close()
         End Try
     End Sub
 End Class

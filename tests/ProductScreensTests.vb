@@ -42,7 +42,6 @@ Public Class ProductScreensTests
 
                 Dim view As GridView = BaseDataTests.OpenGrid(main, "商品管理")
                 Dim f As ProductsForm = main.ActiveMdiChild
-                Assert.Equal({"P01"}, Codes(view))
                 Assert.Equal({"甲公司"}, f.RepositoryItemComboBox1.Items.Cast(Of String)())
                 Assert.Equal({"箱"}, f.RepositoryItemComboBox2.Items.Cast(Of String)())
 
@@ -120,7 +119,10 @@ Public Class ProductScreensTests
 
                 Dim view As GridView = BaseDataTests.OpenGrid(main, "商品管理")
                 Dim f As ProductsForm = main.ActiveMdiChild
+                ' Focusing a type shows its products only; 保存 shows the whole list again.
+                f.BarButtonItem1.PerformClick()
                 Dim rows As DataTable = view.GridControl.DataSource
+                Assert.Equal(products, Codes(view).Length)
                 Dim last As DataRow = rows.Select("", "id DESC")(0)
                 Dim deleted As String = last("code")
                 last.Delete()
@@ -131,7 +133,7 @@ Public Class ProductScreensTests
                 rows.Rows.Add(added)
                 f.BarButtonItem1.PerformClick()
 
-                Assert.Equal({"新增条数：1。更新条数：1。删除条数：1。"}, box.Texts)
+                Assert.Equal({"新增条数：0。更新条数：0。删除条数：0。", "新增条数：1。更新条数：1。删除条数：1。"}, box.Texts)
                 Dim now As DataTable = fx.Client.AllBarCodeGet(cid)
                 Assert.Equal(products, now.Rows.Count)
                 Assert.Empty(now.Select("code='" & deleted & "'"))

@@ -27,7 +27,7 @@ Public Class StockScreensTests
     ''' <summary>The stock of each product in the warehouse, as "code:num" sorted.</summary>
     Private Function Stock(ByVal wid As Integer) As String()
         Dim products As DataTable = fx.Client.AllBarCodeGet(Module1.cid)
-        Return fx.Client.wstockGet(Module1.cid, wid).Rows.Cast(Of DataRow)().Select(Function(r) products.Select("id=" & r("pid"))(0)("code") & ":" & r("num")).OrderBy(Function(s) s).ToArray()
+        Return fx.Client.wstockGet(Module1.cid, wid).Rows.Cast(Of DataRow)().Select(Function(r) CStr(products.Select("id=" & r("pid"))(0)("code")) & ":" & CStr(r("num"))).OrderBy(Function(s) s).ToArray()
     End Function
 
     ''' <summary>The codes the grid's code column offers.</summary>
@@ -263,7 +263,8 @@ Public Class StockScreensTests
                 t.Start()
                 main.clickitem("关于")
             End Using
-            Assert.Equal({Module1.titlestr, Application.ProductVersion, Module1.infostr}, shown)
+            Dim version As String = GetType(AboutMeForm).Assembly.GetCustomAttribute(Of AssemblyInformationalVersionAttribute)().InformationalVersion
+            Assert.Equal({Module1.titlestr, version, Module1.infostr}, shown)
         Finally
             main.Close()
         End Try

@@ -405,6 +405,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             _grid.RowCount = 0
             _grid.Columns.Clear()
             _grid.ReadOnly = Not OptionsBehavior.Editable
+            _grid.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
             If IndicatorWidth > 0 Then _grid.RowHeadersWidth = IndicatorWidth
             If Appearance.Row.Options.UseTextOptions Then
                 Dim aligns() As DataGridViewContentAlignment = {DataGridViewContentAlignment.MiddleLeft, DataGridViewContentAlignment.MiddleLeft,
@@ -419,7 +420,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                     column = New DataGridViewTextBoxColumn
                 End If
                 column.HeaderText = c.HeaderText
-                column.Width = c.Width
+                ' The columns share the grid's width in proportion to their widths.
+                column.FillWeight = c.Width
                 column.ReadOnly = Not c.OptionsColumn.AllowEdit OrElse c.OptionsColumn.ReadOnly
                 column.SortMode = DataGridViewColumnSortMode.NotSortable
                 ' Typed text is parsed to the field's type before it reaches the row.
@@ -467,7 +469,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         ' Enter in the new-item row adds the typed row; the new-item row stays focused for the next one.
         ' An Enter still inside a cell editor (one that closed a combo list) is left to the editor.
         Private Sub OnEnterKey(sender As Object, e As CancelEventArgs)
-            Console.WriteLine("ENTERKEY edit=" & _grid.IsCurrentCellInEditMode & " " & Environment.StackTrace.Split(vbLf).Skip(2).Take(12).Aggregate(Function(a, b) a & vbLf & b))
             If _grid.IsCurrentCellInEditMode Then
                 e.Cancel = True
             ElseIf _focused = GridControl.NewItemRowHandle AndAlso _newRow IsNot Nothing Then
@@ -622,10 +623,15 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private Sub OnCellClick(sender As Object, e As DataGridViewCellEventArgs)
             If e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse Not TypeOf _grid.Columns(e.ColumnIndex).CellTemplate Is ComboCell Then Return
             If _cellMoved AndAlso HandleOf(e.RowIndex) <> GridControl.NewItemRowHandle Then Return
-            If _grid.BeginEdit(False) AndAlso TypeOf _grid.EditingControl Is ComboBox Then
-                _grid.EditingControl.Focus()
-                DirectCast(_grid.EditingControl, ComboBox).DroppedDown = True
-            End If
+            If _grid.BeginEdit(False) AndAlso TypeOf _grid.EditingControl Is ComboBox Then _grid.BeginInvoke(New MethodInvoker(AddressOf DropDown))
+        End Sub
+
+        ' After the click is done, so that the list keeps the keyboard.
+        Private Sub DropDown()
+            Dim combo As ComboBox = TryCast(_grid.EditingControl, ComboBox)
+            If combo Is Nothing OrElse Not _grid.IsCurrentCellInEditMode Then Return
+            combo.Focus()
+            combo.DroppedDown = True
         End Sub
     End Class
 
@@ -633,6 +639,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
     Friend Class GridSurface
         Inherits DataGridView
         Friend Resetting As Boolean
+        Private _keyDone As Boolean
         Friend Event Reset As EventHandler
         Friend Event EnterKey As CancelEventHandler
 
@@ -643,24 +650,33 @@ Namespace DevExpress.XtraGrid.Views.Grid
             RaiseEvent Reset(Me, e)
         End Sub
 
-        ' In a cell editor (but not in an open combo list) Enter ends the edit and then moves on, as Enter
-        ' does outside the editor, and Escape takes the edit back.
+        ' In a cell editor (but not in an open combo list) Enter ends the edit, and in a text editor then
+        ' goes on as Enter outside the editor does; Escape takes the edit back.
         Protected Overrides Function ProcessKeyPreview(ByRef m As Message) As Boolean
             Const WM_KEYDOWN As Integer = &H100
-            If m.Msg = WM_KEYDOWN AndAlso IsCurrentCellInEditMode AndAlso Not (TypeOf EditingControl Is ComboBox AndAlso DirectCast(EditingControl, ComboBox).DroppedDown) Then
-                Select Case CInt(m.WParam)
-                    Case Keys.Enter
-                        If EndEdit() Then ProcessDataGridViewKey(New KeyEventArgs(Keys.Enter))
-                        Return True
-                    Case Keys.Escape
-                        CancelEdit()
-                        If IsCurrentCellInEditMode Then EndEdit()
-                        InvalidateCell(CurrentCell)
-                        Return True
-                End Select
+            Dim key As Keys = CInt(m.WParam)
+            If m.Msg <> WM_KEYDOWN OrElse Not IsCurrentCellInEditMode OrElse (key <> Keys.Enter AndAlso key <> Keys.Escape) Then Return MyBase.ProcessKeyPreview(m)
+            Dim combo As ComboBox = TryCast(EditingControl, ComboBox)
+            If combo IsNot Nothing AndAlso combo.DroppedDown Then Return MyBase.ProcessKeyPreview(m)
+            ' With the focus on the grid itself, the key that went to the editor comes to the grid's OnKeyDown too.
+            _keyDone = Focused
+            If key = Keys.Escape Then
+                CancelEdit()
+                If IsCurrentCellInEditMode Then EndEdit()
+                InvalidateCell(CurrentCell)
+            ElseIf EndEdit() AndAlso combo Is Nothing Then
+                ProcessDataGridViewKey(New KeyEventArgs(Keys.Enter))
             End If
-            Return MyBase.ProcessKeyPreview(m)
+            Return True
         End Function
+
+        Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
+            If _keyDone Then
+                _keyDone = False
+            Else
+                MyBase.OnKeyDown(e)
+            End If
+        End Sub
 
         ' Enter outside a cell editor asks EnterKey first; Cancel means it was handled there.
         Protected Overrides Function ProcessDataGridViewKey(e As KeyEventArgs) As Boolean

@@ -22,6 +22,7 @@ Public Module Program
         binding.MaxReceivedMessageSize = Integer.MaxValue
         binding.MaxBufferSize = Integer.MaxValue
         binding.ReaderQuotas = Xml.XmlDictionaryReaderQuotas.Max
+        binding.HostNameComparisonMode = HostNameComparisonMode.Exact
         Dim host As New ServiceHost(New Service1(storepath), New Uri(address))
         host.AddServiceEndpoint(GetType(IService1), binding, address)
         host.Open()
