@@ -1,7 +1,6 @@
 ' Stand-in for the DevExpress grid (DevExpress.XtraGrid) that src/ names, written on plain WinForms:
 ' GridControl hosts a DataGridView in virtual mode, and its GridView shows the DataSource through the
 ' view's visible columns, writes edits to the data, keeps a new-item row and raises the view's events.
-Imports System.Collections.ObjectModel
 Imports System.IO
 Imports System.Linq
 Imports DevExpress.Utils
@@ -631,7 +630,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim combo As ComboBox = TryCast(_grid.EditingControl, ComboBox)
             If combo Is Nothing OrElse Not _grid.IsCurrentCellInEditMode Then Return
             combo.Focus()
-            combo.DroppedDown = True
+            combo.DroppedDown = combo.Items.Count > 0
         End Sub
     End Class
 
@@ -651,21 +650,25 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Sub
 
         ' In a cell editor (but not in an open combo list) Enter ends the edit, and in a text editor then
-        ' goes on as Enter outside the editor does; Escape takes the edit back.
+        ' goes on as Enter outside the editor does; Tab ends the edit and moves to the next cell; Escape
+        ' takes the edit back.
         Protected Overrides Function ProcessKeyPreview(ByRef m As Message) As Boolean
             Const WM_KEYDOWN As Integer = &H100
             Dim key As Keys = CInt(m.WParam)
-            If m.Msg <> WM_KEYDOWN OrElse Not IsCurrentCellInEditMode OrElse (key <> Keys.Enter AndAlso key <> Keys.Escape) Then Return MyBase.ProcessKeyPreview(m)
+            If m.Msg <> WM_KEYDOWN OrElse Not IsCurrentCellInEditMode OrElse (key <> Keys.Enter AndAlso key <> Keys.Escape AndAlso key <> Keys.Tab) Then Return MyBase.ProcessKeyPreview(m)
             Dim combo As ComboBox = TryCast(EditingControl, ComboBox)
-            If combo IsNot Nothing AndAlso combo.DroppedDown Then Return MyBase.ProcessKeyPreview(m)
+            If combo IsNot Nothing AndAlso combo.DroppedDown Then
+                If key <> Keys.Tab Then Return MyBase.ProcessKeyPreview(m)
+                combo.DroppedDown = False
+            End If
             ' With the focus on the grid itself, the key that went to the editor comes to the grid's OnKeyDown too.
             _keyDone = Focused
             If key = Keys.Escape Then
                 CancelEdit()
                 If IsCurrentCellInEditMode Then EndEdit()
                 InvalidateCell(CurrentCell)
-            ElseIf EndEdit() AndAlso combo Is Nothing Then
-                ProcessDataGridViewKey(New KeyEventArgs(Keys.Enter))
+            ElseIf EndEdit() AndAlso (combo Is Nothing OrElse key = Keys.Tab) Then
+                ProcessDataGridViewKey(New KeyEventArgs(key Or ModifierKeys))
             End If
             Return True
         End Function
@@ -711,7 +714,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim item As RepositoryItemComboBox = DirectCast(OwningColumn.Tag, GridColumn).ColumnEdit
             DirectCast(DataGridView.EditingControl, ComboEditor).Fill(item, CStr(initialFormattedValue))
         End Sub
-
     End Class
 
     Friend Class ComboEditor
