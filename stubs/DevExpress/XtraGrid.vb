@@ -328,6 +328,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
             AddHandler _grid.CellFormatting, AddressOf OnCellFormatting
             AddHandler _grid.RowPostPaint, AddressOf OnRowPostPaint
             AddHandler _grid.CellClick, AddressOf OnCellClick
+            ' A click on a row header focuses that row, as a click on one of its cells does.
+            AddHandler _grid.RowHeaderMouseClick, Sub(s, e) If e.RowIndex >= 0 AndAlso _grid.ColumnCount > 0 Then _grid.CurrentCell = _grid(If(_grid.CurrentCell Is Nothing, 0, _grid.CurrentCell.ColumnIndex), e.RowIndex)
             ' A value that does not fit the column's type keeps the editor open until it is corrected.
             AddHandler _grid.DataError, Sub(s, e) e.ThrowException = False
             AddHandler _grid.KeyDown, Sub(s, e) RaiseEvent KeyDown(Me, e)
