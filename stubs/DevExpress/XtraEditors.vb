@@ -147,9 +147,36 @@ Namespace DevExpress.XtraEditors
     ''' <summary>Two panels side by side; SplitterPosition is the width of Panel1, which keeps it when resized.</summary>
     Public Class SplitContainerControl
         Inherits SplitContainer
+        Implements ISupportInitialize
+
+        ' Children anchored to the panels keep their designed bounds until the designer has sized the panels.
+        Private ReadOnly _anchors As New Dictionary(Of Control, AnchorStyles)
+        Private _initializing As Boolean
 
         Public Sub New()
             FixedPanel = FixedPanel.Panel1
+            AddHandler Panel1.ControlAdded, AddressOf OnPanelControlAdded
+            AddHandler Panel2.ControlAdded, AddressOf OnPanelControlAdded
+        End Sub
+
+        Private Sub OnPanelControlAdded(sender As Object, e As ControlEventArgs)
+            If Not _initializing OrElse e.Control.Dock <> DockStyle.None Then Return
+            _anchors(e.Control) = e.Control.Anchor
+            e.Control.Anchor = AnchorStyles.Top Or AnchorStyles.Left
+        End Sub
+
+        Public Shadows Sub BeginInit() Implements ISupportInitialize.BeginInit
+            _initializing = True
+            MyBase.BeginInit()
+        End Sub
+
+        Public Shadows Sub EndInit() Implements ISupportInitialize.EndInit
+            MyBase.EndInit()
+            _initializing = False
+            For Each pair As KeyValuePair(Of Control, AnchorStyles) In _anchors
+                pair.Key.Anchor = pair.Value
+            Next
+            _anchors.Clear()
         End Sub
 
         Public Property SplitterPosition As Integer
