@@ -144,10 +144,14 @@ Public Class MainForm
                     aboutmef.Activate()
                 End If
             Case "帮助"
-                Dim si As String = Application.StartupPath & "\help\帮助文档.htm"
+                Dim si As String = Path.Combine(Application.StartupPath, "help", "帮助文档.htm")
                 If File.Exists(si) Then
 
-                    Process.Start(si)
+                    If Environment.OSVersion.Platform = PlatformID.Unix Then
+                        Process.Start("xdg-open", """" & si & """")
+                    Else
+                        Process.Start(si)
+                    End If
                 End If
             Case "用户管理"
                 If usermanf Is Nothing OrElse usermanf.IsDisposed = True Then

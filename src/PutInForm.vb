@@ -104,7 +104,7 @@ Public Class PutInForm
         If e.KeyCode = Keys.Delete Then
             If MessageBox.Show("确定要删除?", "确认", MessageBoxButtons.YesNo) <> Windows.Forms.DialogResult.Yes Then Return
             Dim tid As String = GridView1.GetDataRow(GridView1.FocusedRowHandle)("id")
-            If Not web.myclient.ProducttypeDel(tid) Then
+            If Not web.myclient.putintableDel(tid) Then
                 MsgBox("删除失败！", MsgBoxStyle.Information, "提示")
                 Return
             End If

@@ -100,6 +100,18 @@ Public Class PutOutForm
         bindproname()
     End Sub
 
+    Private Sub GridView1_KeyDown(sender As Object, e As KeyEventArgs) Handles GridView1.KeyDown
+        If e.KeyCode = Keys.Delete Then
+            If MessageBox.Show("确定要删除?", "确认", MessageBoxButtons.YesNo) <> Windows.Forms.DialogResult.Yes Then Return
+            Dim tid As String = GridView1.GetDataRow(GridView1.FocusedRowHandle)("id")
+            If Not web.myclient.PutOutTableDel(tid) Then
+                MsgBox("删除失败！", MsgBoxStyle.Information, "提示")
+                Return
+            End If
+            bindgrid()
+        End If
+    End Sub
+
     Private Sub GridView1_RowUpdated(sender As Object, e As DevExpress.XtraGrid.Views.Base.RowObjectEventArgs) Handles GridView1.RowUpdated
         If TextEdit1.Text = "" Then
             MsgBox("请输入单号！", MsgBoxStyle.Information, "提示")

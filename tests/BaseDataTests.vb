@@ -85,4 +85,23 @@ Public Class BaseDataTests
             main.Close()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ReturnInACellEditorAddsTheNewRow()
+        Dim main As MainForm = fx.LogIn("回车测试公司")
+        Try
+            Dim view As GridView = OpenGrid(main, "计量单位")
+            Dim surface As DataGridView = view.GridControl.Controls.OfType(Of DataGridView)().First()
+            surface.CurrentCell = surface(0, 0)
+            surface.BeginEdit(False)
+            surface.EditingControl.Text = "箱"
+            ' The key as it comes to the cell's text editor.
+            Dim key As Message = Message.Create(surface.EditingControl.Handle, &H100, New IntPtr(Keys.Enter), IntPtr.Zero)
+            surface.EditingControl.PreProcessMessage(key)
+            Application.DoEvents()
+            Assert.Equal({"箱"}, fx.Client.UntilTableGet(Module1.cid).Rows.Cast(Of DataRow)().Select(Function(r) r("until")))
+        Finally
+            main.Close()
+        End Try
+    End Sub
 End Class

@@ -1,3 +1,6 @@
+Imports DevExpress.XtraGrid
+Imports DevExpress.XtraGrid.Views.Grid
+
 <Collection("IxriNo")>
 Public Class PutSlipTests
     Private ReadOnly fx As ServiceFixture
@@ -38,6 +41,15 @@ Public Class PutSlipTests
                 Assert.Equal(pid, CStr(own.Rows(0)("aid")))
                 Assert.Equal(0, other.Rows.Count)
                 Assert.Equal(1, box.Texts.Count)
+
+                ' Delete takes just that line off the slip; the product types stay.
+                fx.Client.producttypeInsert(Module1.cid, "零食", 0, 0, 0)
+                StockListTests.AddLine(slip, "饼干[P01]", 6, "productname")
+                Dim view As GridView = CType(slip.Controls.Find("GridControl1", True)(0), GridControl).MainView
+                view.FocusedRowHandle = 0
+                BaseDataTests.PressKey(view, Keys.Delete)
+                Assert.Equal({"6"}, Query(slip, "S-1").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("num"))))
+                Assert.Equal(1, fx.Client.ProducttypeGet(Module1.cid).Rows.Count)
             Finally
                 main.Close()
             End Try

@@ -269,4 +269,32 @@ Public Class StockScreensTests
             main.Close()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub HelpHandsItsPageToXdgOpen()
+        Dim bin As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "IxriNo.Tests.bin")).FullName
+        Dim said As String = Path.Combine(bin, "said.txt")
+        File.WriteAllText(Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "printf '%s' ""$1"" > """ & said & """" & vbLf)
+        Process.Start("chmod", "+x """ & Path.Combine(bin, "xdg-open") & """").WaitForExit()
+        File.Delete(said)
+        ' The page as the build puts it beside the program; here the program is the test host.
+        Dim page As String = Path.Combine(Application.StartupPath, "help", "帮助文档.htm")
+        Dim placed As Boolean = Not File.Exists(page)
+        If placed Then Directory.CreateDirectory(Path.GetDirectoryName(page)) : File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "help", "帮助文档.htm"), page)
+        Dim oldpath As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", bin & ":" & oldpath)
+        Dim main As MainForm = fx.LogIn("帮助公司")
+        Try
+            main.clickitem("帮助")
+            Dim waited As Stopwatch = Stopwatch.StartNew()
+            While Not File.Exists(said) AndAlso waited.ElapsedMilliseconds < 10000
+                Threading.Thread.Sleep(50)
+            End While
+            Assert.Equal(page, File.ReadAllText(said))
+        Finally
+            Environment.SetEnvironmentVariable("PATH", oldpath)
+            If placed Then File.Delete(page)
+            main.Close()
+        End Try
+    End Sub
 End Class

@@ -80,6 +80,9 @@ Namespace ServiceReference1
         <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/IService1/putintableexistcode", ReplyAction:="http://tempuri.org/IService1/putintableexistcodeResponse")>  _
         Function putintableexistcode(ByVal cid As Integer, ByVal code As String) As String
         
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/IService1/putintableDel", ReplyAction:="http://tempuri.org/IService1/putintableDelResponse")>  _
+        Function putintableDel(ByVal id As Integer) As Boolean
+        
         <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/IService1/PutOutTableInsert", ReplyAction:="http://tempuri.org/IService1/PutOutTableInsertResponse")>  _
         Function PutOutTableInsert(ByVal cid As Integer, ByVal uid As Integer, ByVal code As String, ByVal aid As Integer, ByVal tm As Date, ByVal num As Integer) As Boolean
         
@@ -88,6 +91,9 @@ Namespace ServiceReference1
         
         <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/IService1/PutOutTableexistcode", ReplyAction:="http://tempuri.org/IService1/PutOutTableexistcodeResponse")>  _
         Function PutOutTableexistcode(ByVal cid As Integer, ByVal code As String) As String
+        
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/IService1/PutOutTableDel", ReplyAction:="http://tempuri.org/IService1/PutOutTableDelResponse")>  _
+        Function PutOutTableDel(ByVal id As Integer) As Boolean
         
         <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/IService1/WarehouseGet", ReplyAction:="http://tempuri.org/IService1/WarehouseGetResponse")>  _
         Function WarehouseGet(ByVal cid As Integer) As System.Data.DataTable

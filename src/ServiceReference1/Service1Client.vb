@@ -131,6 +131,10 @@ Namespace ServiceReference1
             Return MyBase.Channel.putintableexistcode(cid, code)
         End Function
         
+        Public Function putintableDel(ByVal id As Integer) As Boolean Implements IxriNo.ServiceReference1.IService1.putintableDel
+            Return MyBase.Channel.putintableDel(id)
+        End Function
+        
         Public Function PutOutTableInsert(ByVal cid As Integer, ByVal uid As Integer, ByVal code As String, ByVal aid As Integer, ByVal tm As Date, ByVal num As Integer) As Boolean Implements IxriNo.ServiceReference1.IService1.PutOutTableInsert
             Return MyBase.Channel.PutOutTableInsert(cid, uid, code, aid, tm, num)
         End Function
@@ -141,6 +145,10 @@ Namespace ServiceReference1
         
         Public Function PutOutTableexistcode(ByVal cid As Integer, ByVal code As String) As String Implements IxriNo.ServiceReference1.IService1.PutOutTableexistcode
             Return MyBase.Channel.PutOutTableexistcode(cid, code)
+        End Function
+        
+        Public Function PutOutTableDel(ByVal id As Integer) As Boolean Implements IxriNo.ServiceReference1.IService1.PutOutTableDel
+            Return MyBase.Channel.PutOutTableDel(id)
         End Function
         
         Public Function WarehouseGet(ByVal cid As Integer) As System.Data.DataTable Implements IxriNo.ServiceReference1.IService1.WarehouseGet

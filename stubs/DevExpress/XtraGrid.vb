@@ -328,8 +328,12 @@ Namespace DevExpress.XtraGrid.Views.Grid
             AddHandler _grid.CellFormatting, AddressOf OnCellFormatting
             AddHandler _grid.RowPostPaint, AddressOf OnRowPostPaint
             AddHandler _grid.CellClick, AddressOf OnCellClick
-            ' A click on a row header focuses that row, as a click on one of its cells does.
-            AddHandler _grid.RowHeaderMouseClick, Sub(s, e) If e.RowIndex >= 0 AndAlso _grid.ColumnCount > 0 Then _grid.CurrentCell = _grid(If(_grid.CurrentCell Is Nothing, 0, _grid.CurrentCell.ColumnIndex), e.RowIndex)
+            ' A click on a row header focuses that row, as a click on one of its cells does (Mono raises
+            ' no RowHeaderMouseClick for it).
+            AddHandler _grid.MouseClick, Sub(s, e)
+                                             Dim hit As DataGridView.HitTestInfo = _grid.HitTest(e.X, e.Y)
+                                             If hit.Type = DataGridViewHitTestType.RowHeader AndAlso hit.RowIndex >= 0 AndAlso _grid.ColumnCount > 0 Then _grid.CurrentCell = _grid(If(_grid.CurrentCell Is Nothing, 0, _grid.CurrentCell.ColumnIndex), hit.RowIndex)
+                                         End Sub
             ' A value that does not fit the column's type keeps the editor open until it is corrected.
             AddHandler _grid.DataError, Sub(s, e) e.ThrowException = False
             AddHandler _grid.KeyDown, Sub(s, e) RaiseEvent KeyDown(Me, e)
@@ -468,11 +472,20 @@ Namespace DevExpress.XtraGrid.Views.Grid
         End Sub
 
         ' Enter in the new-item row adds the typed row; the new-item row stays focused for the next one.
-        ' An Enter still inside a cell editor (one that closed a combo list) is left to the editor.
+        ' Under Mono a cell editor's Enter comes here and not through ProcessKeyPreview: in an open combo
+        ' list it takes the entry, elsewhere it ends the edit, and goes on only from a text editor.
         Private Sub OnEnterKey(sender As Object, e As CancelEventArgs)
             If _grid.IsCurrentCellInEditMode Then
+                Dim combo As ComboBox = TryCast(_grid.EditingControl, ComboBox)
                 e.Cancel = True
-            ElseIf _focused = GridControl.NewItemRowHandle AndAlso _newRow IsNot Nothing Then
+                If combo IsNot Nothing AndAlso combo.DroppedDown Then
+                    combo.DroppedDown = False
+                ElseIf _grid.EndEdit() AndAlso combo Is Nothing Then
+                    e.Cancel = False
+                End If
+                If e.Cancel Then Return
+            End If
+            If _focused = GridControl.NewItemRowHandle AndAlso _newRow IsNot Nothing Then
                 e.Cancel = True
                 _grid.BeginInvoke(New MethodInvoker(AddressOf UpdateCurrentRow))
             End If
@@ -624,7 +637,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Private Sub OnCellClick(sender As Object, e As DataGridViewCellEventArgs)
             If e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse Not TypeOf _grid.Columns(e.ColumnIndex).CellTemplate Is ComboCell Then Return
             If _cellMoved AndAlso HandleOf(e.RowIndex) <> GridControl.NewItemRowHandle Then Return
-            If _grid.BeginEdit(False) AndAlso TypeOf _grid.EditingControl Is ComboBox Then _grid.BeginInvoke(New MethodInvoker(AddressOf DropDown))
+            ' Mono has begun the edit already where the click was on the current cell.
+            If (_grid.IsCurrentCellInEditMode OrElse _grid.BeginEdit(False)) AndAlso TypeOf _grid.EditingControl Is ComboBox Then _grid.BeginInvoke(New MethodInvoker(AddressOf DropDown))
         End Sub
 
         ' After the click is done, so that the list keeps the keyboard.

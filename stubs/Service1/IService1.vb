@@ -40,6 +40,8 @@ Public Interface IService1
     <OperationContract()> Function putintableget(ByVal cid As Integer, ByVal code As String) As DataTable
     <OperationContract()> Function PutOutTableInsert(ByVal cid As Integer, ByVal uid As Integer, ByVal code As String, ByVal aid As Integer, ByVal tm As Date, ByVal num As Integer) As Boolean
     <OperationContract()> Function PutOutTableget(ByVal cid As Integer, ByVal code As String) As DataTable
+    <OperationContract()> Function putintableDel(ByVal id As Integer) As Boolean
+    <OperationContract()> Function PutOutTableDel(ByVal id As Integer) As Boolean
 
     <OperationContract()> Function ProducttypeGet(ByVal uid As String) As DataTable
     <OperationContract()> Function producttypeInsert(ByVal uid As String, ByVal name As String, ByVal pid As Integer, ByVal sort As Integer, ByVal mark As Integer) As Boolean

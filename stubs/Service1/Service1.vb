@@ -419,6 +419,18 @@ Public Class Service1
             Return Copy("putout", Pick("putout", "cid", cid, "code", code))
         End SyncLock
     End Function
+
+    Public Function putintableDel(ByVal id As Integer) As Boolean Implements IService1.putintableDel
+        SyncLock ds
+            Return Remove("putin", id)
+        End SyncLock
+    End Function
+
+    Public Function PutOutTableDel(ByVal id As Integer) As Boolean Implements IService1.PutOutTableDel
+        SyncLock ds
+            Return Remove("putout", id)
+        End SyncLock
+    End Function
 #End Region
 
 #Region "companies, users, menus, notices, log"
