@@ -168,6 +168,7 @@ Public Class ProductScreensTests
                 Assert.Equal("鲜果", f.TreeList1.FindNodeByFieldValue("id", food).Nodes(0).Text)
 
                 ' A type with children is deleted only when the question is answered yes (No first, then Yes).
+                fx.Client.AllBarCodeInsert(Module1.cid, Module1.uid, "T01", "苹果", "", "", food, 0, 0, 0, 0, "", 0)
                 Pick(f, "食品")
                 f.SimpleButton4.PerformClick()
                 Assert.Equal(2, fx.Client.ProducttypeGet(Module1.cid).Rows.Count)
@@ -175,6 +176,13 @@ Public Class ProductScreensTests
                 Assert.Equal(0, fx.Client.ProducttypeGet(Module1.cid).Rows.Count)
                 Assert.Equal(0, CType(f.TreeList1, TreeView).Nodes.Count)
                 Assert.Equal({"该节点下所有类型将被删除！", "该节点下所有类型将被删除！"}, box.Texts)
+
+                ' A type added afterwards gets an id of its own: 食品's product 苹果 does not show under it.
+                f.TextEdit1.Text = "饮料"
+                f.SimpleButton1.PerformClick()
+                Dim view As GridView = BaseDataTests.OpenGrid(main, "商品管理")
+                Pick(main.ActiveMdiChild, "饮料")
+                Assert.Empty(Codes(view))
             Finally
                 main.Close()
             End Try

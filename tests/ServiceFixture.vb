@@ -23,8 +23,9 @@ Public Class ServiceFixture
 
     Public Sub New()
         ' As the program's start does: under Mono the client stalls on a thread that has a Windows
-        ' Forms synchronization context.
+        ' Forms synchronization context, and it lets go of an idle connection before the host drops it.
         WindowsFormsSynchronizationContext.AutoInstall = False
+        Net.ServicePointManager.MaxServicePointIdleTime = 10000
         host = Service1.Program.Start(Client.Endpoint.Address.Uri.ToString(), storepath)
     End Sub
 

@@ -37,9 +37,11 @@ Public Class StockScreensTests
 
     ''' <summary>
     ''' Runs click; when the file dialog it opens is up (Mono's own dialog), types path as the file
-    ''' name and presses its Open/Save button.
+    ''' name and presses its Open/Save button. The dialog opens in path's folder, not in the one
+    ''' Mono's ~/.mono/mwf_config remembers (which may not exist).
     ''' </summary>
     Private Shared Sub AnswerFileDialog(ByVal dlg As FileDialog, ByVal path As String, ByVal click As Action)
+        dlg.InitialDirectory = IO.Path.GetDirectoryName(path)
         Dim field As Func(Of String, Object) = Function(n) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlg)
         Using t As New Timer With {.Interval = 20}
             AddHandler t.Tick,

@@ -12,6 +12,10 @@ Namespace My
             ' Under Mono the service client stalls after a few calls made on the UI thread while
             ' a Windows Forms synchronization context is installed there.
             Global.System.Windows.Forms.WindowsFormsSynchronizationContext.AutoInstall = False
+            ' The service stand-in's host (Mono's HttpListener) drops a kept-alive connection after 15 s
+            ' idle, while the client keeps it for 100 s: a call sent on it just as it was dropped failed
+            ' (ReceiveFailure). The client lets go of an idle connection first.
+            Global.System.Net.ServicePointManager.MaxServicePointIdleTime = 10000
         End Sub
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _

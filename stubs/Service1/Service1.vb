@@ -12,7 +12,8 @@ Public Class Service1
     Private storepath As String
 
     ' Table:columns. id, cid, pid, wid, aid, type, num, nonum, isman, mark, sort and companyid are
-    ' integers, basemoney and salemoney doubles, tm a time, the rest strings.
+    ' integers, basemoney and salemoney doubles, tm a time, the rest strings. lastid keeps the highest
+    ' id each table has given, so that the id of a deleted row is not given again.
     Private Shared ReadOnly tables() As String = {
         "companys:id,companyname,tm",
         "users:id,cid,name,pwd,isman,typestr,tm",
@@ -28,7 +29,8 @@ Public Class Service1
         "woutmaps:id,cid,pid,wid,num,uid,tm",
         "putin:id,cid,uid,code,aid,num,tm",
         "putout:id,cid,uid,code,aid,num,tm",
-        "userlog:id,cid,uid,msg,mark,ip,tm"}
+        "userlog:id,cid,uid,msg,mark,ip,tm",
+        "lastid:name,id"}
     Private Const intcols As String = ",id,cid,pid,wid,aid,type,num,nonum,isman,mark,sort,companyid,"
 
     Public Sub New(ByVal storepath As String)
@@ -98,8 +100,12 @@ Public Class Service1
         For Each r As DataRow In tb.Rows
             id = Math.Max(id, CInt(r("id")))
         Next
+        Dim last As List(Of DataRow) = Pick("lastid", "name", t)
+        If last.Count = 0 Then last.Add(ds.Tables("lastid").Rows.Add(t, 0))
+        id = Math.Max(id, CInt(last(0)("id"))) + 1
+        last(0)("id") = id
         Dim newrow As DataRow = tb.NewRow()
-        newrow("id") = id + 1
+        newrow("id") = id
         SetValues(newrow, pairs)
         tb.Rows.Add(newrow)
         Save()
