@@ -94,7 +94,12 @@ Public Class PutInForm
         Dim tid As Integer = sodnode.GetValue(1)
         bindgrid()
         Dim barf As DataTable = web.myclient.AllBarCodeGet2(cid, tid)
-
+        ' The 商品名称 list holds the type's products in the "name[code]" format that RowUpdated parses.
+        Dim proitem As DevExpress.XtraEditors.Repository.RepositoryItemComboBox = GridColumn4.ColumnEdit
+        proitem.Items.Clear()
+        For i As Integer = 0 To barf.Rows.Count - 1
+            proitem.Items.Add(barf.Rows(i)("name") & "[" & barf.Rows(i)("code") & "]")
+        Next
     End Sub
     Private Sub TreeList1_FocusedNodeChanged(sender As Object, e As DevExpress.XtraTreeList.FocusedNodeChangedEventArgs) Handles TreeList1.FocusedNodeChanged
         bindproname()
