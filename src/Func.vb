@@ -14,13 +14,13 @@ Public Class Func
         Dim ret As String = ""
         Dim temp As Integer
         Dim sb As String = New String(" "c, 150)
-        ' The result is the number of characters copied, not counting the terminator. Values
-        ' longer than 149 characters are cut off, and a missing key gives 0, which makes the
+        ' The result is the number of bytes copied, not counting the terminator. Values
+        ' longer than 149 bytes are cut off, and a missing key gives 0, which makes the
         ' result "".
         temp = GetPrivateProfileString(string1, string2, "", sb, 150, filepath)
-        ' Only the copied characters are kept, which drops the trailing padding spaces of the
-        ' buffer.
-        ret = Mid(sb, 1, temp)
+        ' A double-byte character counts twice, so the text is also cut at its terminator, which
+        ' drops the trailing padding spaces of the buffer.
+        ret = countstr(Mid(sb, 1, temp))
         Return ret
     End Function
     ''' <summary>
@@ -28,9 +28,8 @@ Public Class Func
     ''' </summary>
     Function update_ini_config(ByVal string1 As String, ByVal string2 As String, ByVal string3 As String, ByVal filepath As String) As Boolean
         Dim ret As Boolean = False
-        ' The API result is not examined, so this function reports True whenever the call returns.
-        WritePrivateProfileString(string1, string2, string3, filepath)
-        ret = True
+        ' The API returns 0 when the file cannot be written.
+        ret = WritePrivateProfileString(string1, string2, string3, filepath) <> 0
         Return ret
     End Function
 

@@ -140,6 +140,8 @@ Public Class MainForm
                 If aboutmef Is Nothing OrElse aboutmef.IsDisposed = True Then
                     aboutmef = New AboutMeForm
                     aboutmef.ShowDialog()
+                    ' A closed dialog is only hidden, so it is disposed for the next click to open a new one.
+                    aboutmef.Dispose()
                 Else
                     aboutmef.Activate()
                 End If

@@ -218,7 +218,7 @@ Public Class ProductsForm
         Dim otb() As DataRow = alltb.Select("type=0")
         If otb.Length > 0 Then
             ' This node carries id 0, so focusing it passes 0 to AllBarCodeGet2 as the category.
-            TreeList1.AppendNode(New Object() {"[未知商品]", 0, 0, sort}, -1)
+            TreeList1.AppendNode(New Object() {"[未知商品]", 0, 0, 0}, -1)
         End If
 
         TreeList1.ExpandAll()
@@ -237,6 +237,8 @@ Public Class ProductsForm
     '绑定商品列表
     Public Sub treebindgrid()
         Dim node As TreeListNode = TreeList1.FocusedNode
+        ' Clearing the tree focuses no node, and there is no type to list then.
+        If node Is Nothing Then Exit Sub
         ' Index 1 is the id column, matching the {name, id, pid, sort} order given to AppendNode.
         Dim idd As Integer = node.GetValue(1)
         GridControl1.DataSource = web.myclient.AllBarCodeGet2(cid, idd)
@@ -312,6 +314,8 @@ Public Class ProductsForm
         Dim dragrect As New Rectangle(New Point((downhitinfo.HitPoint.X - (SystemInformation.DragSize.Width / 2)), (downhitinfo.HitPoint.Y - (SystemInformation.DragSize.Height / 2))), SystemInformation.DragSize)
         If dragrect.Contains(New Point(e.X, e.Y)) = False Then
             Dim row As DataRowView = GridView1.GetRow(downhitinfo.RowHandle)
+            ' A press on the header or an empty area holds no row to drag.
+            If row Is Nothing Then Exit Sub
             Dim rowlist As New List(Of DataRowView)() From {row}
             GridControl1.DoDragDrop(rowlist, Windows.Forms.DragDropEffects.Copy)
         End If
@@ -347,10 +351,10 @@ Public Class ProductsForm
         End If
 
         ' The category comes from the focused tree node, not from the row's type column, so saving
-        ' an edit assigns the row to the selected category.
+        ' an edit assigns the row to the selected category; with no types yet it stays 0.
         Dim type As Integer = 0
         Dim node As TreeListNode = TreeList1.FocusedNode
-        Dim aid As Integer = node.GetValue(1)
+        Dim aid As Integer = If(node Is Nothing, 0, node.GetValue(1))
         type = aid
 
         Dim basemoney As Double = 0

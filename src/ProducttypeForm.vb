@@ -90,6 +90,7 @@ Public Class ProducttypeForm
     End Sub
 
     Private Sub SimpleButton3_Click(sender As System.Object, e As System.EventArgs) Handles SimpleButton3.Click
+        If TreeList1.FocusedNode Is Nothing Then Exit Sub
         Dim name As String = TextEdit1.Text
         If name = "" Then
             MsgBox("请填写完整！", MsgBoxStyle.Information, "提示")
@@ -97,9 +98,10 @@ Public Class ProducttypeForm
             Dim pid As Integer = LabelControl4.Text '获取当前ID
             Dim Pname As Integer = LabelControl5.Text '上级id
             Dim sort As Integer = TreeList1.FocusedNode.GetValue(3) ' 获取排序
-            Dim mark As Integer = TreeList1.FocusedNode.GetValue(2) '获取等级
+            ' Column 2 holds the parent id, so the level is read from the loaded rows and kept.
+            Dim mark As Integer = tb.Select("id='" & pid & "'")(0).Item("mark") '获取等级
 
-            If Not (web.myclient.ProducttypeUpdate(CInt(pid), name, mark, sort, Pname)) Then
+            If Not (web.myclient.ProducttypeUpdate(CInt(pid), name, Pname, sort, mark)) Then
                 MsgBox("修改失败！", MsgBoxStyle.Information, "提示")
             Else
                 bindtree()
@@ -113,6 +115,7 @@ Public Class ProducttypeForm
 
     Private Sub SimpleButton4_Click(sender As System.Object, e As System.EventArgs) Handles SimpleButton4.Click
         Dim pid As Integer = LabelControl4.Text ' 当前的id
+        If TreeList1.FocusedNode Is Nothing Then Exit Sub
         ' Confirmation is asked only when the node has children, and a leaf is deleted without
         ' asking.
         If TreeList1.FocusedNode.HasChildren = True Then

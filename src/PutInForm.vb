@@ -135,8 +135,14 @@ Public Class PutInForm
         If Not IsDBNull(row("num")) Then num = row("num")
         ' The product name cell holds "name[code]", and the text between the brackets is the code.
         ' For example, with "Milk[A01]", "[" is at 5 and "]" is at 9, so Mid(p, 6, 3) gives "A01".
-        Dim code As String = Mid(productname, InStr(productname, "[") + 1, InStr(productname, "]") - InStr(productname, "[") - 1) '截取编码
-        Dim pid As Integer = web.myclient.AllBarCodeGetByCode(cid, code)
+        ' A name typed without its bracketed code, or with a code no product has, is refused.
+        Dim code As String = ""
+        If InStr(productname, "]") > InStr(productname, "[") Then code = Mid(productname, InStr(productname, "[") + 1, InStr(productname, "]") - InStr(productname, "[") - 1) '截取编码
+        Dim pid As String = web.myclient.AllBarCodeGetByCode(cid, code)
+        If pid = "" Then
+            MsgBox("请填写商品名称！", MsgBoxStyle.Information, "提示")
+            Return
+        End If
 
         ' A negative handle is the new-item row, and only that row is saved. Edits to existing
         ' rows are rejected and reloaded away.

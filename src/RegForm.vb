@@ -13,6 +13,10 @@ Public Class RegForm
         Dim CompanysID As String = Module1.web.myclient.CompanysGetIDByName(companyname)
         If CompanysID = "" Then
             Dim CompanysInsert As Boolean = Module1.web.myclient.CompanysInsert(companyname)
+            If Not CompanysInsert Then
+                MsgBox(UserName & "用户注册失败！", MsgBoxStyle.Information, "提示")
+                Exit Sub
+            End If
             ' The ID is read back by name, since the insert reports only success or failure.
             CompanysID = Module1.web.myclient.CompanysGetIDByName(companyname)
             If Module1.web.myclient.UsersExist(UserName, CompanysID) Then

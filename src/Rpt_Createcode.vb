@@ -19,6 +19,8 @@ Public Class Rpt_Createcode
         Detail.BorderWidth = PageWidth
         ' Assigning to Integer rounds; a PageHeight of 150 gives 14.76, stored as 15.
         Dim HeightByCM As Integer = PageHeight / 10.16
+        ' The band is filled afresh each time it prints, so barcodes are not added twice.
+        Detail.Band.Controls.Clear()
 
         ' Barcodes are placed by row index, so a row with a null code leaves an empty gap rather
         ' than closing up.

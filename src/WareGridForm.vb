@@ -142,7 +142,7 @@ Public Class WareGridForm
                     count = count + parr2(k).Item("num")
                 Next
                 Dim str As String = "[未知商品]" & "[" & count & "]"
-                TreeList1.AppendNode(New Object() {str, 0, pid, sort}, -1)
+                TreeList1.AppendNode(New Object() {str, 0, 0, 0}, -1)
             End If
 
         End If

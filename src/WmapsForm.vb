@@ -15,6 +15,8 @@ Public Class WmapsForm
         If dt IsNot Nothing Then
             If MsgBox("数据未保存，是否要保存？", MsgBoxStyle.YesNo, "提示") = MsgBoxResult.Yes Then
                 save()
+                ' Rows that save could not book keep the form open.
+                e.Cancel = Me.lasttb.GetChanges(DataRowState.Added) IsNot Nothing
             End If
         End If
 
@@ -69,7 +71,7 @@ Public Class WmapsForm
                     Me.RepositoryItemComboBox1.Items.Add(scode)
                 Next
             Case Else
-                Dim sroww() As DataRow = stb.Select("companyname='" & ComboBoxEdit1.Text & "'")
+                Dim sroww() As DataRow = stb.Select("companyname='" & ComboBoxEdit1.Text.Replace("'", "''") & "'")
                 If (sroww.Length > 0) Then
                     Dim sid As Integer = sroww(0).Item("id")
                     ptb = web.myclient.AllBarCodeGet3(cid, sid)
@@ -95,7 +97,7 @@ Public Class WmapsForm
             End If
             Dim scode As String = e.Value
             If scode <> "" Then
-                Dim proww() As DataRow = ptb.Select("code='" & scode & "'")
+                Dim proww() As DataRow = ptb.Select("code='" & scode.Replace("'", "''") & "'")
                 If (proww.Length > 0) Then
                     Me.GridView1.SetFocusedRowCellValue("pname", proww(0).Item("name"))
                     Me.GridView1.SetFocusedRowCellValue("pid", proww(0).Item("id"))
@@ -137,6 +139,11 @@ Public Class WmapsForm
         dt = lasttb.GetChanges(DataRowState.Added)
         If dt IsNot Nothing Then
             For i As Integer = 0 To dt.Rows.Count - 1
+                ' A typed code that no product has leaves pid empty, and its line is not booked.
+                If IsDBNull(dt.Rows(i).Item("pid")) Then
+                    MsgBox("请先在商品管理中输入商品，然后才可以在这里选择！", MsgBoxStyle.Information, "提示")
+                    Continue For
+                End If
                 Dim pid As Integer = dt.Rows(i).Item("pid")
                 ' The quantity is held as Double and converted to Integer here, so fractions are
                 ' rounded, for example 2.5 becomes 2.
@@ -152,9 +159,9 @@ Public Class WmapsForm
                 End If
             Next
         End If
-        ' Commits the deletions and marks the remaining rows unchanged, so closing the form no
-        ' longer prompts for them.
-        lasttb.AcceptChanges()
+        ' Booked rows are gone already; rows left were not booked and stay new, so the next save
+        ' and the close prompt still see them.
+        If lasttb.Rows.Count = 0 Then lasttb.AcceptChanges()
     End Sub
 
     Private Sub SimpleButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton1.Click

@@ -14,6 +14,8 @@ Public Class woutmapsform
         If Not (newdt Is Nothing) Then
             If (MsgBox("数据未保存，是否要保存？", MsgBoxStyle.YesNo, "提示") = MsgBoxResult.Yes) Then
                 Call save()
+                ' Rows that save could not book keep the form open.
+                e.Cancel = lasttb.GetChanges(DataRowState.Added) IsNot Nothing
             End If
         End If
     End Sub
@@ -62,7 +64,7 @@ Public Class woutmapsform
                 End If
                 Dim barcode As String = e.Value
                 If barcode <> "" Then
-                    Dim sparr() As DataRow = ptb.Select("code='" & barcode & "'")
+                    Dim sparr() As DataRow = ptb.Select("code='" & barcode.Replace("'", "''") & "'")
                     ' pid stays 0 for a barcode not in ptb, so the stock lookup below finds no
                     ' match and oldnum is left unset.
                     Dim pid As Integer = 0
@@ -98,13 +100,21 @@ Public Class woutmapsform
                 whid = wha(0)("id")
             End If
             Dim id As Integer
+            ' The chosen warehouse's stock is read now, not taken from oldnum, which was captured
+            ' when the row was filled and may belong to another warehouse or be out of date.
+            Dim stock As DataTable = web.myclient.wstockGet(cid, whid)
             For i As Integer = 0 To newdt.Rows.Count - 1
                 id = newdt.Rows(i)("id")
+                ' A typed code that no product has leaves pid empty, and its line is not booked.
+                If IsDBNull(newdt.Rows(i)("pid")) Then
+                    MsgBox("请先在商品管理中输入商品，然后才可以在这里选择！", MsgBoxStyle.Information, "提示")
+                    Continue For
+                End If
                 Dim pid As Integer = newdt.Rows(i)("pid")
                 Dim num As Double = newdt.Rows(i)("num")
-                Dim oldnum As Double = newdt.Rows(i)("oldnum")
-                ' Stock is the oldnum captured when the row was filled, not a fresh read, so
-                ' quantities posted since then are not subtracted.
+                Dim oldnum As Double = 0
+                Dim sarr() As DataRow = stock.Select("pid='" & pid & "'")
+                If sarr.Length > 0 Then oldnum = sarr(0)("num")
                 If oldnum - num < 0 Then
                     MsgBox("出库数量不能超过库存!", MsgBoxStyle.Information, "提示")
                 Else
@@ -112,6 +122,8 @@ Public Class woutmapsform
                     If Not web.myclient.woutmapsInsert(cid, pid, whid, CInt(num), uid) Then
                         MsgBox(pid & "保存错误!", MsgBoxStyle.Information, "提示")
                     Else
+                        ' Later rows for the same product are checked against what is left.
+                        If sarr.Length > 0 Then sarr(0)("num") = oldnum - num
                         Dim arr() As DataRow = lasttb.Select("id='" & id & "'")
                         If arr.Length > 0 Then
                             arr(0).Delete()
@@ -120,9 +132,9 @@ Public Class woutmapsform
                 End If
             Next
         End If
-        ' Rows refused for low stock or a failed insert stay visible but become Unchanged here, so
-        ' neither the next save nor the close prompt picks them up again.
-        lasttb.AcceptChanges()
+        ' Booked rows are gone already; rows refused for low stock or a failed insert stay new, so
+        ' the next save and the close prompt still see them.
+        If lasttb.Rows.Count = 0 Then lasttb.AcceptChanges()
     End Sub
 
 
@@ -135,7 +147,7 @@ Public Class woutmapsform
             wid = wa(0)("id")
         End If
         ' Reloads the stock snapshot after posting so rows added afterwards show the reduced
-        ' stock; rows already in the grid keep their old value.
+        ' stock; rows already in the grid keep their old value, and save reads the stock again.
         pptb = web.myclient.wstockGet(cid, wid)
     End Sub
 
@@ -182,16 +194,15 @@ Public Class woutmapsform
         If (ptb Is Nothing) Then
             MsgBox("请先选择仓库！", MsgBoxStyle.Information, "提示")
         Else
-            ' The added "全部产品" entry is not in stb, so it leaves companyid at 0 and filters on
-            ' companyid='0'.
+            ' The added "全部产品" entry is not in stb; it lists every stocked product.
             Dim companyid = 0
             Dim companyname As String = ComboBoxEdit1.Text
-            Dim ca() As DataRow = stb.Select("companyname='" & companyname & "'")
+            Dim ca() As DataRow = stb.Select("companyname='" & companyname.Replace("'", "''") & "'")
             If ca.Length > 0 Then
                 companyid = ca(0)("id")
             End If
 
-            Dim pparr() As DataRow = ptb.Select("companyid='" & companyid & "'")
+            Dim pparr() As DataRow = ptb.Select(If(companyname = "全部产品", "", "companyid='" & companyid & "'"))
             RepositoryItemComboBox1.Items.Clear()
 
             For i As Integer = 0 To pparr.Length - 1

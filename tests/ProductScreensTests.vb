@@ -65,6 +65,9 @@ Public Class ProductScreensTests
                 Assert.Equal({"F01", "P01"}, fx.Client.AllBarCodeGet2(cid, daily).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("code"))).OrderBy(Function(c) c))
                 Assert.Empty(Codes(view))
 
+                ' 产品类别 reloads the tree.
+                f.BarButtonItem3.PerformClick()
+                Assert.Equal(2, CType(f.TreeList1, TreeView).Nodes.Count)
                 Pick(f, "日用品")
                 view.FocusedRowHandle = Array.IndexOf(CType(view.GridControl.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("code"))).ToArray(), "F01")
                 BaseDataTests.PressKey(view, Keys.Delete)
@@ -89,6 +92,21 @@ Public Class ProductScreensTests
                 BaseDataTests.EditRow(view, GridControl.NewItemRowHandle, "code", "T01", "name", "苹果")
                 Assert.Equal({"已经存在编码为T01的商品了！"}, box.Texts)
                 Assert.Equal({"毛巾"}, fx.Client.AllBarCodeGet(Module1.cid).Rows.Cast(Of DataRow)().Select(Function(r) r("name")))
+            Finally
+                main.Close()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AProductTypedBeforeAnyTypeIsAddedWithoutOne()
+        Dim main As MainForm = fx.LogIn("无类型公司")
+        Using box As New MsgBoxWatcher
+            Try
+                Dim view As GridView = BaseDataTests.OpenGrid(main, "商品管理")
+                BaseDataTests.EditRow(view, GridControl.NewItemRowHandle, "code", "F01", "name", "苹果")
+                Assert.Equal("0", CStr(fx.Client.AllBarCodeGet(Module1.cid).Rows(0)("type")))
+                Assert.Empty(box.Texts)
             Finally
                 main.Close()
             End Try
@@ -152,6 +170,9 @@ Public Class ProductScreensTests
         Dim main As MainForm = fx.LogIn("类型公司")
         Using box As New MsgBoxWatcher(DialogResult.No, DialogResult.Yes)
             Try
+                ' A type added and deleted first, so 食品's id is not 1 and a level taken from an id shows.
+                fx.Client.producttypeInsert(Module1.cid, "占位", 0, 10, 0)
+                fx.Client.ProducttypeDel(fx.Client.ProducttypeGet(Module1.cid).Rows(0)("id"))
                 main.clickitem("商品类型管理")
                 Dim f As ProducttypeForm = main.ActiveMdiChild
                 f.TextEdit1.Text = "食品"
@@ -164,7 +185,7 @@ Public Class ProductScreensTests
                 f.TextEdit1.Text = "鲜果"
                 f.SimpleButton3.PerformClick()
                 Dim food As Integer = fx.Client.ProducttypeGet(Module1.cid).Select("name='食品'")(0)("id")
-                Assert.Equal({"食品|0", "鲜果|" & food}, fx.Client.ProducttypeGet(Module1.cid).Rows.Cast(Of DataRow)().Select(Function(r) r("name") & "|" & r("pid")))
+                Assert.Equal({"食品|0|0", "鲜果|" & food & "|1"}, fx.Client.ProducttypeGet(Module1.cid).Rows.Cast(Of DataRow)().Select(Function(r) r("name") & "|" & r("pid") & "|" & r("mark")))
                 Assert.Equal("鲜果", f.TreeList1.FindNodeByFieldValue("id", food).Nodes(0).Text)
 
                 ' A type with children is deleted only when the question is answered yes (No first, then Yes).
@@ -175,6 +196,9 @@ Public Class ProductScreensTests
                 f.SimpleButton4.PerformClick()
                 Assert.Equal(0, fx.Client.ProducttypeGet(Module1.cid).Rows.Count)
                 Assert.Equal(0, CType(f.TreeList1, TreeView).Nodes.Count)
+                ' With no type left, 修改名称 and 删除项目 do nothing.
+                f.SimpleButton3.PerformClick()
+                f.SimpleButton4.PerformClick()
                 Assert.Equal({"该节点下所有类型将被删除！", "该节点下所有类型将被删除！"}, box.Texts)
 
                 ' A type added afterwards gets an id of its own: 食品's product 苹果 does not show under it.

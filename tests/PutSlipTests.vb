@@ -41,6 +41,9 @@ Public Class PutSlipTests
                 Assert.Equal(0, StockListTests.Rows(slip).Rows.Count)
 
                 Query(slip, "S-1")
+                ' A name typed without its [code] is refused.
+                StockListTests.AddLine(slip, "饼干", 4, "productname")
+                Assert.Equal("请填写商品名称！", box.Texts.Last())
                 StockListTests.AddLine(slip, items(0), 4, "productname")
                 Assert.Equal(0, Query(slip, "S-2").Rows.Count)
                 Dim rows As DataTable = Query(slip, "S-1")
@@ -53,7 +56,7 @@ Public Class PutSlipTests
                 Dim other As DataTable = If(isin, fx.Client.PutOutTableget(Module1.cid, "S-1"), fx.Client.putintableget(Module1.cid, "S-1"))
                 Assert.Equal(pid, CStr(own.Rows(0)("aid")))
                 Assert.Equal(0, other.Rows.Count)
-                Assert.Equal(1, box.Texts.Count)
+                Assert.Equal(2, box.Texts.Count)
 
                 ' Delete takes just that line off the slip; the product types stay.
                 StockListTests.AddLine(slip, "饼干[P01]", 6, "productname")

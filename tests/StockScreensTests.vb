@@ -128,6 +128,13 @@ Public Class StockScreensTests
                 Assert.Equal({"A01:1", "B01:4"}, Stock(w2))
                 Assert.Empty(StockListTests.Rows(f).Rows)
                 Assert.Empty(box.Texts)
+
+                ' A typed code that is no product is not booked.
+                StockListTests.AddLine(f, "X01", 1)
+                StockListTests.Click(f, "SimpleButton1")
+                Assert.Equal({"请先在商品管理中输入商品，然后才可以在这里选择！"}, box.Texts)
+                Assert.Equal({"A01:1", "B01:4"}, Stock(w2))
+                StockListTests.Rows(f).Rows.Clear()
             Finally
                 main.Close()
             End Try
@@ -164,7 +171,8 @@ Public Class StockScreensTests
     <Fact>
     Public Sub BookingWithoutAWarehouseIsRefused()
         Dim main As MainForm = fx.LogIn("无仓公司")
-        Using box As New MsgBoxWatcher(DialogResult.No, DialogResult.No)
+        ' The last two answers leave the unsaved rows when the screens close.
+        Using box As New MsgBoxWatcher(DialogResult.No, DialogResult.No, DialogResult.OK, DialogResult.No, DialogResult.No)
             Try
                 AddProduct("C01", "饼干")
                 main.clickitem("入库操作")
@@ -190,7 +198,7 @@ Public Class StockScreensTests
     <Fact>
     Public Sub ClosingWithUnsavedRowsAsksToSave()
         Dim main As MainForm = fx.LogIn("未保存公司")
-        Using box As New MsgBoxWatcher(DialogResult.Yes, DialogResult.No)
+        Using box As New MsgBoxWatcher(DialogResult.Yes, DialogResult.No, DialogResult.OK, DialogResult.No, DialogResult.Yes, DialogResult.OK, DialogResult.No)
             Try
                 AddProduct("U01", "纸巾")
                 Dim w As Integer = AddWarehouse("一号仓")
@@ -211,6 +219,26 @@ Public Class StockScreensTests
                 main.clickitem("入库操作")
                 Module1.wmapsf.Close()
                 Assert.Equal({"数据未保存，是否要保存？", "数据未保存，是否要保存？"}, box.Texts)
+
+                ' A row whose booking failed (its product is gone) still makes closing ask.
+                Dim pid As Integer = AddProduct("U02", "湿巾")
+                main.clickitem("入库操作")
+                StockListTests.Choose(Module1.wmapsf, "ComboBoxEdit1", "全部产品")
+                StockListTests.Choose(Module1.wmapsf, "ComboBoxEdit2", "一号仓")
+                StockListTests.AddLine(Module1.wmapsf, "U02", 1)
+                fx.Client.AllbarCodeDel(pid)
+                StockListTests.Click(Module1.wmapsf, "SimpleButton1")
+                Module1.wmapsf.Close()
+                Assert.True(Module1.wmapsf.IsDisposed)
+                ' Saving on close without a warehouse keeps the screen open.
+                main.clickitem("入库操作")
+                StockListTests.Choose(Module1.wmapsf, "ComboBoxEdit1", "全部产品")
+                StockListTests.AddLine(Module1.wmapsf, "U01", 1)
+                Module1.wmapsf.Close()
+                Assert.False(Module1.wmapsf.IsDisposed)
+                Module1.wmapsf.Close()
+                Assert.Equal({"数据未保存，是否要保存？", "数据未保存，是否要保存？", pid & "保存错误!", "数据未保存，是否要保存？", "数据未保存，是否要保存？", "请选择收货仓库！", "数据未保存，是否要保存？"}, box.Texts)
+                Assert.Equal({"U01:3"}, Stock(w))
             Finally
                 main.Close()
             End Try
@@ -225,6 +253,7 @@ Public Class StockScreensTests
                 Dim pid As Integer = AddProduct("O01", "雨伞")
                 AddProduct("O02", "雨衣")
                 Dim w As Integer = AddWarehouse("一号仓")
+                Dim w2 As Integer = AddWarehouse("二号仓")
                 fx.Client.wmapsInsert(Module1.cid, pid, w, 5, Module1.uid)
 
                 main.clickitem("出库操作")
@@ -242,6 +271,25 @@ Public Class StockScreensTests
                 ' The stock is read again, so a new row shows what is left.
                 StockListTests.AddLine(f, "O01", 1)
                 Assert.Equal("3", CStr(StockListTests.Rows(f).Rows(1)("oldnum")))
+
+                ' Saved under another warehouse, the rows are checked against its stock (none).
+                StockListTests.Choose(f, "ComboBoxEdit2", "二号仓")
+                StockListTests.Click(f, "SimpleButton1")
+                Assert.Empty(fx.Client.wstockGet(Module1.cid, w2).Rows)
+                ' A refused row cut to 3 is saved next time, and the row of 1 no longer fits.
+                StockListTests.Choose(f, "ComboBoxEdit2", "一号仓")
+                BaseDataTests.EditRow(f.GridView1, 0, "num", 3)
+                StockListTests.Click(f, "SimpleButton1")
+                Assert.Equal({"O01:0"}, Stock(w))
+                Assert.Equal({"1"}, StockListTests.Rows(f).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("num"))))
+                ' A typed code that is no product is not booked.
+                StockListTests.Rows(f).Rows.Clear()
+                StockListTests.AddLine(f, "X01", 1)
+                StockListTests.Click(f, "SimpleButton1")
+                Assert.Equal({"出库数量不能超过库存!", "出库数量不能超过库存!", "出库数量不能超过库存!", "出库数量不能超过库存!", "请先在商品管理中输入商品，然后才可以在这里选择！"}, box.Texts)
+                StockListTests.Rows(f).Rows.Clear()
+                StockListTests.Choose(f, "ComboBoxEdit1", "全部产品")
+                Assert.Equal({"O01"}, Offered(f.RepositoryItemComboBox1))
             Finally
                 main.Close()
             End Try

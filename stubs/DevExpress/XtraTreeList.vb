@@ -79,7 +79,9 @@ Namespace DevExpress.XtraTreeList
             If Not _clearing Then FocusedNode = TryCast(e.Node, TreeListNode)
         End Sub
 
+        ''' <summary>Removes every node; as in a tree list, a focused node's going raises FocusedNodeChanged with none.</summary>
         Friend Sub ClearNodes()
+            Dim hadFocus As Boolean = _focused IsNot Nothing
             _clearing = True
             Try
                 _focused = Nothing
@@ -88,6 +90,7 @@ Namespace DevExpress.XtraTreeList
             Finally
                 _clearing = False
             End Try
+            If hadFocus Then RaiseEvent FocusedNodeChanged(Me, New FocusedNodeChangedEventArgs(Nothing))
         End Sub
 
         Public Function CalcHitInfo(pt As Point) As TreeListHitInfo
