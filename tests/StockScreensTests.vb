@@ -250,7 +250,9 @@ Public Class StockScreensTests
         Dim main As MainForm = fx.LogIn("出库公司")
         Using box As New MsgBoxWatcher
             Try
-                Dim pid As Integer = AddProduct("O01", "雨伞")
+                ' O01 comes from a supplier, so 全部产品 below lists more than the products of none.
+                fx.Client.SupplierInsert(Module1.cid, "甲公司", "", "", "", "", "")
+                Dim pid As Integer = AddProduct("O01", "雨伞", 0, fx.Client.SupplierTableGet(Module1.cid).Rows(0)("id"))
                 AddProduct("O02", "雨衣")
                 Dim w As Integer = AddWarehouse("一号仓")
                 Dim w2 As Integer = AddWarehouse("二号仓")
