@@ -47,6 +47,6 @@ Public Class LoginForm
 
     Private Sub LoginForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         TextEdit1.Select()
-        backinfo.star()
+        backinfo.start()
     End Sub
 End Class

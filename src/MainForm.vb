@@ -10,7 +10,7 @@ Public Class MainForm
     Dim producttypef As ProducttypeForm
     Dim productsf As ProductsForm
     Dim waregridf As WareGridForm
-    Dim wmpasreportf As WmapsReportForm
+    Dim wmapsreportf As WmapsReportForm
     Dim wmapsoutreportf As WmapsOutReportForm
     Dim createcodef As CreateCodeForm
     Dim usermanf As UserManForm
@@ -174,13 +174,13 @@ Public Class MainForm
                     createcodef.Activate()
                 End If
             Case "入库查看"
-                If wmpasreportf Is Nothing OrElse wmpasreportf.IsDisposed = True Then
-                    wmpasreportf = New WmapsReportForm
-                    wmpasreportf.MdiParent = Me
-                    wmpasreportf.WindowState = FormWindowState.Maximized
-                    wmpasreportf.Show()
+                If wmapsreportf Is Nothing OrElse wmapsreportf.IsDisposed = True Then
+                    wmapsreportf = New WmapsReportForm
+                    wmapsreportf.MdiParent = Me
+                    wmapsreportf.WindowState = FormWindowState.Maximized
+                    wmapsreportf.Show()
                 Else
-                    wmpasreportf.Activate()
+                    wmapsreportf.Activate()
                 End If
             Case "出库查看"
                 If wmapsoutreportf Is Nothing OrElse wmapsoutreportf.IsDisposed = True Then
@@ -303,7 +303,7 @@ Public Class MainForm
         Me.BarStaticItem4.Caption = "版本:" + Application.ProductVersion
 
 
-        Module1.CreateCahetable()
+        Module1.CreateCachetable()
         bindnar()
         Me.BarStaticItem5.Caption = "网络正常"
         Me.BarStaticItem5.Appearance.ForeColor = Color.White

@@ -11,16 +11,16 @@ Module Module1
 
 
     'Mark查询
-    Public CaheTable As DataTable '配置缓存
-    Public CaheTableType As Integer = 0
+    Public CacheTable As DataTable '配置缓存
+    Public CacheTableType As Integer = 0
     Public wmapsf As WmapsForm
     Public woutmapsf As woutmapsform
 
-    Public Sub CreateCahetable()
+    Public Sub CreateCachetable()
         ' Runs only once; later calls keep the existing table and its rows.
-        If Not CaheTable Is Nothing Then Exit Sub
-        CaheTable = New DataTable
-        CaheTable.Columns.Add("code")
+        If Not CacheTable Is Nothing Then Exit Sub
+        CacheTable = New DataTable
+        CacheTable.Columns.Add("code")
     End Sub
 
     'Mark Inifile

@@ -240,8 +240,8 @@ Public Class ProductsForm
         ' Clearing the tree focuses no node, and there is no type to list then.
         If node Is Nothing Then Exit Sub
         ' Index 1 is the id column, matching the {name, id, pid, sort} order given to AppendNode.
-        Dim idd As Integer = node.GetValue(1)
-        GridControl1.DataSource = web.myclient.AllBarCodeGet2(cid, idd)
+        Dim typeid As Integer = node.GetValue(1)
+        GridControl1.DataSource = web.myclient.AllBarCodeGet2(cid, typeid)
 
     End Sub
     Private Sub TreeList1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TreeList1.DragDrop

@@ -95,13 +95,13 @@ Public Class ProducttypeForm
         If name = "" Then
             MsgBox("请填写完整！", MsgBoxStyle.Information, "提示")
         Else
-            Dim pid As Integer = LabelControl4.Text '获取当前ID
-            Dim Pname As Integer = LabelControl5.Text '上级id
+            Dim id As Integer = LabelControl4.Text '获取当前ID
+            Dim pid As Integer = LabelControl5.Text '上级id
             Dim sort As Integer = TreeList1.FocusedNode.GetValue(3) ' 获取排序
             ' Column 2 holds the parent id, so the level is read from the loaded rows and kept.
-            Dim mark As Integer = tb.Select("id='" & pid & "'")(0).Item("mark") '获取等级
+            Dim mark As Integer = tb.Select("id='" & id & "'")(0).Item("mark") '获取等级
 
-            If Not (web.myclient.ProducttypeUpdate(CInt(pid), name, Pname, sort, mark)) Then
+            If Not (web.myclient.ProducttypeUpdate(id, name, pid, sort, mark)) Then
                 MsgBox("修改失败！", MsgBoxStyle.Information, "提示")
             Else
                 bindtree()
@@ -114,13 +114,13 @@ Public Class ProducttypeForm
     End Sub
 
     Private Sub SimpleButton4_Click(sender As System.Object, e As System.EventArgs) Handles SimpleButton4.Click
-        Dim pid As Integer = LabelControl4.Text ' 当前的id
+        Dim id As Integer = LabelControl4.Text ' 当前的id
         If TreeList1.FocusedNode Is Nothing Then Exit Sub
         ' Confirmation is asked only when the node has children, and a leaf is deleted without
         ' asking.
         If TreeList1.FocusedNode.HasChildren = True Then
             If MsgBox("该节点下所有类型将被删除！", MsgBoxStyle.YesNo, "提示") = MsgBoxResult.Yes Then
-                If Not (web.myclient.ProducttypeDel(pid)) Then
+                If Not (web.myclient.ProducttypeDel(id)) Then
                     MsgBox("删除失败！", MsgBoxStyle.Information, "提示")
                     Exit Sub
                 Else
@@ -128,7 +128,7 @@ Public Class ProducttypeForm
                 End If
             End If
         Else
-            If Not (web.myclient.ProducttypeDel(pid)) Then
+            If Not (web.myclient.ProducttypeDel(id)) Then
                 MsgBox("删除失败！", MsgBoxStyle.Information, "提示")
                 Exit Sub
             Else

@@ -62,13 +62,13 @@ Public Class PutOutForm
     Public Sub bindtree()
         TreeList1.Nodes.Clear()
         Dim tablef As DataTable = web.myclient.ProducttypeGet(cid)
-        Dim maxid As Integer = 0
+        Dim maxmark As Integer = 0
         If tablef.Rows.Count > 0 Then
-            maxid = tablef.Rows(tablef.Rows.Count - 1)("mark")
+            maxmark = tablef.Rows(tablef.Rows.Count - 1)("mark")
         End If
         ' Nodes are added one mark level at a time, so a parent is appended before
         ' FindNodeByFieldValue looks for it. The last row is taken to hold the highest mark.
-        For i As Integer = 0 To maxid
+        For i As Integer = 0 To maxmark
             Dim rows() As DataRow = tablef.Select("mark='" & i & "'", "sort,name")
             For j As Integer = 0 To rows.Length - 1
                 Dim id As Integer = rows(j)("id")

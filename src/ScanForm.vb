@@ -2,8 +2,8 @@ Public Class ScanForm
 
     Private Sub ScanForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Each scan session starts from an empty list, as the file import does.
-        Module1.CreateCahetable()
-        CaheTable.Rows.Clear()
+        Module1.CreateCachetable()
+        CacheTable.Rows.Clear()
         ListBox1.Items.Clear()
     End Sub
 
@@ -12,9 +12,9 @@ Public Class ScanForm
         If e.KeyCode = Keys.Enter Then
             Dim code As String = TextEdit1.Text
             If code <> "" Then
-                Dim drow As DataRow = CaheTable.NewRow
+                Dim drow As DataRow = CacheTable.NewRow
                 drow.Item("code") = code
-                CaheTable.Rows.Add(drow)
+                CacheTable.Rows.Add(drow)
                 ListBox1.Items.Add(code)
             End If
             TextEdit1.Text = ""
@@ -22,12 +22,12 @@ Public Class ScanForm
     End Sub
 
     Private Sub SimpleButton1_Click(sender As Object, e As EventArgs) Handles SimpleButton1.Click
-        ' CaheTableType is set by the screen that opened this dialog: 0 stock in, 1 stock out.
-        Select Case CaheTableType
+        ' CacheTableType is set by the screen that opened this dialog: 0 stock in, 1 stock out.
+        Select Case CacheTableType
             Case 0
-                wmapsf.docahetable()
+                wmapsf.docachetable()
             Case 1
-                woutmapsf.docahetable()
+                woutmapsf.docachetable()
         End Select
         Me.Close()
     End Sub

@@ -167,12 +167,12 @@ Public Class WareGridForm
 
         For i As Integer = 0 To barr.Length - 1
             Dim pid As Integer = barr(i)("pid")
-            Dim cid3 As Integer = barr(i)("id")
+            Dim stockid As Integer = barr(i)("id")
             Dim larr As DataRow() = bartb.Select("id='" & pid & "'")
             If larr.Length > 0 Then
                 Dim ltb As DataRow
                 ltb = lasttb.NewRow
-                ltb("id") = cid3
+                ltb("id") = stockid
                 ' Stock and supplier come from the first warehouse row with this product id.
                 Dim barr3 As DataRow() = pptb.Select("pid='" & pid & "'")
                 If barr3.Length > 0 Then

@@ -170,7 +170,7 @@ Public Class WmapsForm
     End Sub
 
     Private Sub SimpleButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton3.Click
-        CaheTableType = 0
+        CacheTableType = 0
         Dim sf As New ScanForm
         sf.ShowDialog()
     End Sub
@@ -185,8 +185,8 @@ Public Class WmapsForm
         Me.OpenFileDialog1.RestoreDirectory = True
         Me.OpenFileDialog1.Title = "导入文件"
         If Me.OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-            ' Importing replaces the current list, because docahetable also clears the grid.
-            CaheTable.Rows.Clear()
+            ' Importing replaces the current list, because docachetable also clears the grid.
+            CacheTable.Rows.Clear()
             Dim str As String
             str = readlog(OpenFileDialog1.FileName)
             ' The text is split on CR+LF only, so a file with bare line feeds is read as a single
@@ -197,23 +197,23 @@ Public Class WmapsForm
             For c = 0 To arr.Length - 1
                 ' A Nothing comparison also matches an empty string, so blank lines are skipped.
                 If arr(c) <> Nothing Then
-                    drow = CaheTable.NewRow
+                    drow = CacheTable.NewRow
                     drow.Item("code") = arr(c)
-                    CaheTable.Rows.Add(drow)
+                    CacheTable.Rows.Add(drow)
                 End If
             Next
-            docahetable()
+            docachetable()
         End If
     End Sub
 
-    Sub docahetable()
+    Sub docachetable()
         Me.lasttb.Rows.Clear()
-        If CaheTable.Rows.Count > 0 Then
+        If CacheTable.Rows.Count > 0 Then
             ' All codes go into one OR filter so the products are fetched in a single call;
             ' apostrophes are doubled to keep the filter valid.
             Dim tojtb As String = ""
-            For k As Integer = 0 To CaheTable.Rows.Count - 1
-                Dim code As String = CaheTable.Rows(k).Item("code")
+            For k As Integer = 0 To CacheTable.Rows.Count - 1
+                Dim code As String = CacheTable.Rows(k).Item("code")
                 If tojtb = "" Then
                     tojtb = "code='" & code.Replace("'", "''") & "'"
                 Else
@@ -224,8 +224,8 @@ Public Class WmapsForm
                 Exit Sub
             End If
             Dim tmptb As DataTable = web.myclient.AllbarCodeGetBycodeMul(cid, tojtb)
-            For k As Integer = 0 To CaheTable.Rows.Count - 1
-                Dim code As String = CaheTable.Rows(k).Item("code")
+            For k As Integer = 0 To CacheTable.Rows.Count - 1
+                Dim code As String = CacheTable.Rows(k).Item("code")
                 Dim rr() As DataRow = tmptb.Select("code='" & code.Replace("'", "''") & "'")
                 If rr.Length > 0 Then
                     Dim pname As String = rr(0).Item("name")

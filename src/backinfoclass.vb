@@ -2,7 +2,7 @@ Public Class backinfoclass
     Public Event backstr(ByVal str As String)
     Public Event backtb(ByVal tb As DataTable)
 
-    Public Sub star()
+    Public Sub start()
 
         ' Any failure, even one thrown by a backstr handler, is swallowed, and then backtb is not
         ' raised.

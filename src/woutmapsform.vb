@@ -7,7 +7,7 @@ Public Class woutmapsform
     Dim lasttb As DataTable
     Dim pptb As DataTable
 
-    Private Sub WmapsForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub woutmapsform_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' GetChanges returns Nothing when no rows were added, so the prompt appears only while
         ' newly entered rows exist.
         Dim newdt As DataTable = lasttb.GetChanges(DataRowState.Added)
@@ -20,7 +20,7 @@ Public Class woutmapsform
         End If
     End Sub
 
-    Private Sub WmapsForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub woutmapsform_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         lasttb = New DataTable
         lasttb.Columns.Add("id", GetType(Int32))
         lasttb.Columns.Add("code")
@@ -224,32 +224,32 @@ Public Class woutmapsform
         OpenFileDialog1.RestoreDirectory = True
         OpenFileDialog1.Title = "导入文件"
         If (OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK) Then
-            CaheTable.Rows.Clear()
+            CacheTable.Rows.Clear()
 
             Dim fileinfo As String = Module1.readlog(OpenFileDialog1.FileName)
             ' Splits on CR LF; empty strings equal Nothing in VB, so blank lines are skipped.
             Dim filearr() As String = Split(fileinfo, Chr(13) & Chr(10))
             For i As Integer = 0 To filearr.Length - 1
                 If filearr(i) <> Nothing Then
-                    Dim drnew As DataRow = Module1.CaheTable.NewRow
+                    Dim drnew As DataRow = Module1.CacheTable.NewRow
                     drnew("code") = filearr(i)
-                    Module1.CaheTable.Rows.Add(drnew)
+                    Module1.CacheTable.Rows.Add(drnew)
                 End If
             Next
 
-            Call docahetable()
+            Call docachetable()
 
         End If
     End Sub
 
-    Public Sub docahetable()
+    Public Sub docachetable()
         ' Clearing here drops any unsaved grid rows without a prompt before the imported list
         ' replaces them.
         lasttb.Rows.Clear()
-        If CaheTable.Rows.Count > 0 Then
+        If CacheTable.Rows.Count > 0 Then
             Dim wheres As String = ""
-            For i As Integer = 0 To CaheTable.Rows.Count - 1
-                Dim code As String = CaheTable.Rows(i)("code")
+            For i As Integer = 0 To CacheTable.Rows.Count - 1
+                Dim code As String = CacheTable.Rows(i)("code")
                 ' Single quotes are doubled so a code cannot break the filter string.
                 code = Replace(code, "'", "''")
                 If wheres = "" Then
@@ -267,8 +267,8 @@ Public Class woutmapsform
 
             ' Codes not found in tmptb are skipped, and a code listed twice yields two rows of
             ' quantity 1 each.
-            For i = 0 To Module1.CaheTable.Rows.Count - 1
-                Dim code As String = Module1.CaheTable.Rows(i)("code")
+            For i = 0 To Module1.CacheTable.Rows.Count - 1
+                Dim code As String = Module1.CacheTable.Rows(i)("code")
                 Dim tparr() As DataRow = tmptb.Select("code='" & Replace(code, "'", "''") & "'")
                 If tparr.Length > 0 Then
                     Dim pname As String = tparr(0)("name")
@@ -311,7 +311,7 @@ Public Class woutmapsform
             Exit Sub
         End If
         ' Set before opening ScanForm so that form knows which screen it fills.
-        CaheTableType = 1
+        CacheTableType = 1
         Dim x As New ScanForm
         x.ShowDialog()
     End Sub
