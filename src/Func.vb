@@ -11,7 +11,6 @@ Public Class Func
 
 
     Function get_ini_config(ByVal string1 As String, ByVal string2 As String, ByVal filepath As String) As String
-        Dim ret As String = ""
         Dim temp As Integer
         Dim sb As String = New String(" "c, 150)
         ' The result is the number of bytes copied, not counting the terminator. Values
@@ -20,17 +19,14 @@ Public Class Func
         temp = GetPrivateProfileString(string1, string2, "", sb, 150, filepath)
         ' A double-byte character counts twice, so the text is also cut at its terminator, which
         ' drops the trailing padding spaces of the buffer.
-        ret = countstr(Mid(sb, 1, temp))
-        Return ret
+        Return countstr(Mid(sb, 1, temp))
     End Function
     ''' <summary>
     ''' 更新数据
     ''' </summary>
     Function update_ini_config(ByVal string1 As String, ByVal string2 As String, ByVal string3 As String, ByVal filepath As String) As Boolean
-        Dim ret As Boolean = False
         ' The API returns 0 when the file cannot be written.
-        ret = WritePrivateProfileString(string1, string2, string3, filepath) <> 0
-        Return ret
+        Return WritePrivateProfileString(string1, string2, string3, filepath) <> 0
     End Function
 
 
@@ -100,7 +96,7 @@ Public Class Func
         bs = str.ToCharArray()
         If bs.Length > 0 Then
             For i As Integer = 0 To bs.Length - 1
-                If Not bs(i) = Chr(0) Then
+                If Not bs(i) = vbNullChar Then
                     bstr = bstr & bs(i)
                 Else
                     Exit For

@@ -324,7 +324,7 @@ Public Class MainForm
    
     Private Sub Timer2_Tick(sender As System.Object, e As System.EventArgs) Handles Timer2.Tick
         Try
-            Dim td As DateTime = Module1.web.myclient.BackTm()
+            Module1.web.myclient.BackTm()
             Me.BarStaticItem5.Caption = "网络正常"
             Me.BarStaticItem5.Appearance.ForeColor = Color.White
 

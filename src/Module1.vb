@@ -89,8 +89,7 @@ Module Module1
         ' Empty entries, as in "3,,5", are skipped. Output order follows typestr, and repeated ids
         ' give repeated rows.
         Dim gs() As String = Split(typestr, ",")
-        Dim backtb As New DataTable
-        backtb = mtb.Clone()
+        Dim backtb As DataTable = mtb.Clone()
         Dim seltb() As DataRow
         Dim id As Integer
 

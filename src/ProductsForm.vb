@@ -164,7 +164,6 @@ Public Class ProductsForm
         stb = web.myclient.SupplierTableGet(cid)
         For i As Integer = 0 To stb.Rows.Count - 1
             Dim companyname As String = stb.Rows(i).Item("companyname")
-            Dim id As Integer = stb.Rows(i).Item("id")
             RepositoryItemComboBox1.Items.Add(companyname)
         Next
 
@@ -352,10 +351,8 @@ Public Class ProductsForm
 
         ' The category comes from the focused tree node, not from the row's type column, so saving
         ' an edit assigns the row to the selected category; with no types yet it stays 0.
-        Dim type As Integer = 0
         Dim node As TreeListNode = TreeList1.FocusedNode
-        Dim aid As Integer = If(node Is Nothing, 0, node.GetValue(1))
-        type = aid
+        Dim type As Integer = If(node Is Nothing, 0, node.GetValue(1))
 
         Dim basemoney As Double = 0
         If IsDBNull(dr("basemoney")) = False Then

@@ -25,13 +25,10 @@ Public Class Rpt_Createcode
         ' Barcodes are placed by row index, so a row with a null code leaves an empty gap rather
         ' than closing up.
         For idx As Integer = 0 To tb.Rows.Count - 1
-            Dim XRLabel1 As New XRLabel
             Dim BarCode1 As New XRBarCode
 
             If Not IsDBNull(tb.Rows(idx)("code")) Then
-                Dim str3 As String = tb.Rows(idx)("code")
-                Dim str4 As String = tb.Rows(idx)("code")
-                BarCode1.Text = str3
+                BarCode1.Text = tb.Rows(idx)("code")
 
                 BarCode1.Name = idx
 

@@ -16,7 +16,7 @@ Public Class WareGridForm
         lasttb.Columns.Add("companyid")
         lasttb.Columns.Add("companyname")
         ' The supplier table is loaded once here, and getpptb resolves each companyid against it.
-        stb = web.myclient.SupplierTableGet(CInt(cid))
+        stb = web.myclient.SupplierTableGet(cid)
         bindtree()
         bindcangku()
     End Sub
@@ -32,7 +32,7 @@ Public Class WareGridForm
         If wbarr.Length > 0 Then
             pid = wbarr(0).Item("id")
         End If
-        pptb = web.myclient.wstockGet(CInt(cid), pid)
+        pptb = web.myclient.wstockGet(cid, pid)
         ' These columns are not returned by wstockGet. They are filled below from the barcode and
         ' supplier tables.
         pptb.Columns.Add("type", GetType(Integer))
@@ -80,7 +80,7 @@ Public Class WareGridForm
     End Sub
 
     Sub bindcangku()
-        wtb = web.myclient.WarehouseGet(CInt(cid))
+        wtb = web.myclient.WarehouseGet(cid)
         ComboBoxEdit1.Properties.Items.Clear()
         For i As Integer = 0 To wtb.Rows.Count - 1
             Dim name As String

@@ -66,7 +66,6 @@ Public Class WmapsForm
             Case "全部产品"
                 ptb = web.myclient.AllBarCodeGet(cid)
                 For i As Integer = 0 To ptb.Rows.Count - 1
-                    Dim sid As Integer = ptb.Rows(i).Item("id")
                     Dim scode As String = ptb.Rows(i).Item("code")
                     Me.RepositoryItemComboBox1.Items.Add(scode)
                 Next
@@ -76,7 +75,6 @@ Public Class WmapsForm
                     Dim sid As Integer = sroww(0).Item("id")
                     ptb = web.myclient.AllBarCodeGet3(cid, sid)
                     For i As Integer = 0 To ptb.Rows.Count - 1
-                        Dim pid As Integer = ptb.Rows(i).Item("id")
                         Dim pcode As String = ptb.Rows(i).Item("code")
                         Me.RepositoryItemComboBox1.Items.Add(pcode)
                     Next
@@ -122,10 +120,10 @@ Public Class WmapsForm
         ' rows get a real product id.
         Dim ergrr() As DataRow = lasttb.Select("pid=0")
         For i As Integer = 0 To ergrr.Length - 1
-            Dim a1 As String = ergrr(i).Item("code")
-            Dim a2 As String = ergrr(i).Item("pname")
-            web.myclient.AllBarCodeInsert(cid, uid, a1, a2, "", "", 0, 0, 0, 0, 0, "", 0)
-            Dim id As String = web.myclient.AllBarCodeGetByCode(cid, a1)
+            Dim code As String = ergrr(i).Item("code")
+            Dim pname As String = ergrr(i).Item("pname")
+            web.myclient.AllBarCodeInsert(cid, uid, code, pname, "", "", 0, 0, 0, 0, 0, "", 0)
+            Dim id As String = web.myclient.AllBarCodeGetByCode(cid, code)
             ergrr(i).Item("pid") = id
         Next
 

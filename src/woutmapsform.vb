@@ -181,8 +181,6 @@ Public Class woutmapsform
         RepositoryItemComboBox1.Items.Clear()
 
         For i As Integer = 0 To ptb.Rows.Count - 1
-            Dim pid As Integer = ptb.Rows(i)("id")
-            Dim pname As String = ptb.Rows(i)("name")
             Dim code As String = ptb.Rows(i)("code")
             RepositoryItemComboBox1.Items.Add(code)
         Next
@@ -206,8 +204,6 @@ Public Class woutmapsform
             RepositoryItemComboBox1.Items.Clear()
 
             For i As Integer = 0 To pparr.Length - 1
-                Dim pid As Integer = pparr(i)("id")
-                Dim pname As String = pparr(i)("name")
                 Dim code As String = pparr(i)("code")
                 RepositoryItemComboBox1.Items.Add(code)
             Next
@@ -228,7 +224,7 @@ Public Class woutmapsform
 
             Dim fileinfo As String = Module1.readlog(OpenFileDialog1.FileName)
             ' Splits on CR LF; empty strings equal Nothing in VB, so blank lines are skipped.
-            Dim filearr() As String = Split(fileinfo, Chr(13) & Chr(10))
+            Dim filearr() As String = Split(fileinfo, vbCrLf)
             For i As Integer = 0 To filearr.Length - 1
                 If filearr(i) <> Nothing Then
                     Dim drnew As DataRow = Module1.CacheTable.NewRow

@@ -222,14 +222,6 @@ Namespace DevExpress.XtraReports.UI
         End Sub
     End Class
 
-    Public Class XRLabel
-        Inherits XRControl
-
-        Friend Overrides Sub Draw(ByVal g As Graphics, ByVal bounds As RectangleF, ByVal scale As Single)
-            DrawText(g, bounds, bounds.Height * 0.6F)
-        End Sub
-    End Class
-
     ''' <summary>Draws Text in its Symbology, bars Module units wide, the text in a line below;
     ''' a text that the symbology cannot encode leaves the label empty.</summary>
     Public Class XRBarCode
