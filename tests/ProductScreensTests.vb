@@ -113,7 +113,7 @@ Public Class ProductScreensTests
         End Using
     End Sub
 
-    ''' <summary>Issue 12: a row deleted in the grid is deleted as a product by 保存, and no type goes.</summary>
+    ''' <summary>A row deleted in the grid is deleted as a product by 保存, and no type goes.</summary>
     <Fact>
     Public Sub SaveSendsEveryPendingChangeAndDeletesTheProductNotAType()
         Dim main As MainForm = fx.LogIn("保存公司")
@@ -213,7 +213,7 @@ Public Class ProductScreensTests
         End Using
     End Sub
 
-    ''' <summary>Issue 12: a top-level type added by a user whose id is not the company's shows.</summary>
+    ''' <summary>A top-level type added by a user whose id is not the company's shows.</summary>
     <Fact>
     Public Sub ATopTypeAddedByAClerkShowsForTheCompany()
         fx.LogIn("职员公司").Close()
