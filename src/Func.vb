@@ -10,23 +10,23 @@ Public Class Func
     Private Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
 
 
-    Function get_ini_config(ByVal string1 As String, ByVal string2 As String, ByVal filepath As String) As String
-        Dim temp As Integer
+    Function get_ini_config(ByVal section As String, ByVal key As String, ByVal filepath As String) As String
+        Dim count As Integer
         Dim sb As String = New String(" "c, 150)
         ' The result is the number of bytes copied, not counting the terminator. Values
         ' longer than 149 bytes are cut off, and a missing key gives 0, which makes the
         ' result "".
-        temp = GetPrivateProfileString(string1, string2, "", sb, 150, filepath)
+        count = GetPrivateProfileString(section, key, "", sb, sb.Length, filepath)
         ' A double-byte character counts twice, so the text is also cut at its terminator, which
         ' drops the trailing padding spaces of the buffer.
-        Return countstr(Mid(sb, 1, temp))
+        Return countstr(Mid(sb, 1, count))
     End Function
     ''' <summary>
     ''' 更新数据
     ''' </summary>
-    Function update_ini_config(ByVal string1 As String, ByVal string2 As String, ByVal string3 As String, ByVal filepath As String) As Boolean
+    Function update_ini_config(ByVal section As String, ByVal key As String, ByVal value As String, ByVal filepath As String) As Boolean
         ' The API returns 0 when the file cannot be written.
-        Return WritePrivateProfileString(string1, string2, string3, filepath) <> 0
+        Return WritePrivateProfileString(section, key, value, filepath) <> 0
     End Function
 
 
